@@ -1,0 +1,4 @@
+Partial Friend Class MainForm
+    Inherits System.Windows.Forms.Form
+
+End Class
