@@ -1,4 +1,0 @@
-Partial Friend Class MainForm
-    Inherits System.Windows.Forms.Form
-
-End Class
