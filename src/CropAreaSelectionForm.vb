@@ -17,18 +17,23 @@ Friend Class CropAreaSelectionForm
     Private _screenCropRectangle As Rectangle
     Private _imageToCrop As Image
     Private _percentage As Double
+    Private _cropRectangle As Rectangle
 
 #End Region
 
 #Region "Public Properites"
 
     ''' <summary>
-    ''' Recomputed on every read from the current drag points and the current scale.
+    ''' Recomputed on every read from the current drag points and the current scale. A value set
+    ''' before the form loads places the drag points on that area.
     ''' </summary>
-    Public ReadOnly Property CropRectangle() As Rectangle
+    Public Property CropRectangle() As Rectangle
         Get
             Return Me.ConvertControlStartAndEndPointsToRealCoordinatesRectangle()
         End Get
+        Set(ByVal value As Rectangle)
+            _cropRectangle = value
+        End Set
     End Property
 
     Public Property ImageToCrop() As Image
@@ -71,12 +76,11 @@ Friend Class CropAreaSelectionForm
 
         Me.DisplayScaledCenteredImage()
 
-        ' Both drag points still hold their default of (0, 0) here, so all four boxes show 0,
-        ' replacing the designer's defaults.
-        Me.uiAreaHeightTextbox.Text = (_controlEndPoint.Y - _controlStartPoint.Y).ToString(CultureInfo.CurrentCulture)
-        Me.uiAreaWidthTextbox.Text = (_controlEndPoint.X - _controlStartPoint.X).ToString(CultureInfo.CurrentCulture)
-        Me.uiAreaXCoordinateTextbox.Text = _controlStartPoint.X.ToString(CultureInfo.CurrentCulture)
-        Me.uiAreaYCoordinateTextbox.Text = _controlStartPoint.Y.ToString(CultureInfo.CurrentCulture)
+        ' The drag points start on the area set in CropRectangle, scaled like the image, and the
+        ' four boxes show that area, replacing the designer's defaults.
+        _controlStartPoint = New Point(Convert.ToInt32(_cropRectangle.X * _percentage / 100), Convert.ToInt32(_cropRectangle.Y * _percentage / 100))
+        _controlEndPoint = New Point(Convert.ToInt32(_cropRectangle.Right * _percentage / 100), Convert.ToInt32(_cropRectangle.Bottom * _percentage / 100))
+        Me.DisplayCropCoordinates()
 
     End Sub
 

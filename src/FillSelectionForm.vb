@@ -259,6 +259,9 @@ Partial Friend Class FillSelectionForm
 
             _fill.Style = Fill.FillStyle.RadialGradient
             uiFillPreviewControl.SelectedFill = _fill
+            uiLinearGradientStyleGroupbox.Enabled = False
+            uiHatchStyleGroupbox.Enabled = False
+            uiColourTwoGroupbox.Enabled = True
 
         End If
     End Sub

@@ -283,6 +283,9 @@ Friend NotInheritable Class Helper
             ' Any load failure, including a damaged file, is treated as a missing file, and
             ' default settings are used.
             _configurationSettings = MirConfiguration.Configuration.LoadConfiguration(ApplicationConfigurationFile, True)
+            If _configurationSettings Is Nothing Then
+                _configurationSettings = New MirConfiguration.Configuration
+            End If
         Catch ex As Exception
             ' Error thrown means the configuration settings are not found.
             _configurationSettings = New MirConfiguration.Configuration
