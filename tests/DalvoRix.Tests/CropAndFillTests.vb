@@ -1,0 +1,85 @@
+Imports System.IO
+Imports System.Reflection
+Imports DalvoRix.AcumenImageProcessor
+
+''' <summary>
+''' The crop-area selector opened from the cropping panel, and the fill dialog's style choices.
+''' </summary>
+Public Class CropAndFillTests
+
+    Private Shared Sub RaiseMouse(ByVal target As Control, ByVal methodName As String, ByVal location As Point)
+        GetType(Control).GetMethod(methodName, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {New MouseEventArgs(MouseButtons.Left, 1, location.X, location.Y, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub CropSelectorOpensOnTypedAreaAndReturnsTheDraggedArea()
+        Dim imagePath As String = Path.Combine(Path.GetTempPath(), "dalvorix-crop-test.png")
+        Using theBitmap As New Bitmap(400, 300)
+            theBitmap.Save(imagePath, System.Drawing.Imaging.ImageFormat.Png)
+        End Using
+
+        Using host As New Form, theControl As New CroppingOptionsControl
+            host.Controls.Add(theControl)
+            host.Show()
+            theControl.InitializeControl()
+            theControl.SelectedImageFile = New ImageFile(imagePath)
+            theControl.uiAreaXCoordinateTextbox.Text = "100"
+            theControl.uiAreaYCoordinateTextbox.Text = "60"
+            theControl.uiAreaWidthTextbox.Text = "200"
+            theControl.uiAreaHeightTextbox.Text = "120"
+
+            Dim openedOn As Rectangle
+            Dim dragged As Rectangle
+            Dim scale As Double
+            Dim theTimer As New Timer With {.Interval = 200}
+            AddHandler theTimer.Tick, Sub()
+                                          For Each openForm As Form In Application.OpenForms
+                                              Dim selector As CropAreaSelectionForm = TryCast(openForm, CropAreaSelectionForm)
+                                              If selector IsNot Nothing AndAlso selector.Visible Then
+                                                  theTimer.Stop()
+                                                  openedOn = New Rectangle(CInt(selector.uiAreaXCoordinateTextbox.Text), CInt(selector.uiAreaYCoordinateTextbox.Text), CInt(selector.uiAreaWidthTextbox.Text), CInt(selector.uiAreaHeightTextbox.Text))
+                                                  scale = 400 / selector.uiImagePictureBox.Width
+                                                  RaiseMouse(selector.uiImagePictureBox, "OnMouseDown", New Point(10, 10))
+                                                  RaiseMouse(selector.uiImagePictureBox, "OnMouseMove", New Point(60, 40))
+                                                  RaiseMouse(selector.uiImagePictureBox, "OnMouseUp", New Point(60, 40))
+                                                  dragged = selector.CropRectangle
+                                                  selector.uiOkButton.PerformClick()
+                                              End If
+                                          Next
+                                      End Sub
+            theTimer.Start()
+            theControl.uiVisuallySetCropAreaButton.PerformClick()
+            theTimer.Dispose()
+
+            ' The selector shows the typed area, give or take the rounding of its scaled display.
+            Dim tolerance As Integer = CInt(Math.Ceiling(scale)) + 1
+            Assert.InRange(openedOn.X, 100 - tolerance, 100 + tolerance)
+            Assert.InRange(openedOn.Width, 200 - tolerance, 200 + tolerance)
+            Assert.InRange(openedOn.Bottom, 180 - 2 * tolerance, 180 + 2 * tolerance)
+
+            ' The dragged area comes back into the panel's boxes, in image pixels.
+            Assert.InRange(dragged.Width, CInt(50 * scale) - tolerance, CInt(50 * scale) + tolerance)
+            Assert.Equal(dragged.X.ToString(), theControl.uiAreaXCoordinateTextbox.Text)
+            Assert.Equal(dragged.Y.ToString(), theControl.uiAreaYCoordinateTextbox.Text)
+            Assert.Equal(dragged.Width.ToString(), theControl.uiAreaWidthTextbox.Text)
+            Assert.Equal(dragged.Height.ToString(), theControl.uiAreaHeightTextbox.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RadialGradientAfterSolidLetsTheSecondColourBePicked()
+        Using theForm As New FillSelectionForm
+            theForm.Show()
+            theForm.uiFillStyleSolidRadiobutton.Checked = True
+            Assert.False(theForm.uiColourTwoGroupbox.Enabled)
+
+            theForm.uiFillStyleRadialGradientRadiobutton.Checked = True
+
+            Assert.Equal(Fill.FillStyle.RadialGradient, theForm.SelectedFill.Style)
+            Assert.True(theForm.uiColourTwoGroupbox.Enabled)
+            Assert.False(theForm.uiHatchStyleGroupbox.Enabled)
+            Assert.False(theForm.uiLinearGradientStyleGroupbox.Enabled)
+        End Using
+    End Sub
+
+End Class
