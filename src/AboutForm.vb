@@ -52,7 +52,7 @@ Friend Class AboutForm
         Me.uiOkButton.Text = My.Resources.Resource.StandardButtonText_OK
 
         ' Tooltips are set only here; the designer gives the logos none.
-        Me.uiToolTip.SetToolTip(Me.uiDevelopedByPicturebox, My.Resources.Resource.AboutForm_ClickHereToVisitAcumen)
+        Me.uiToolTip.SetToolTip(Me.uiDevelopedByPicturebox, My.Resources.Resource.AboutForm_ClickHereToVisitIxvalio)
         Me.uiToolTip.SetToolTip(Me.uiDevelopedUsingFreeImagePicturebox, My.Resources.Resource.AboutForm_ClickHereToVisitFreeImage)
         Me.uiToolTip.SetToolTip(Me.uiDevelopedWithVisualStudioPicturebox, My.Resources.Resource.AboutForm_ClickHereToVisitMicrosoftVisualStudio)
         Me.uiToolTip.SetToolTip(Me.uiMultipleImageResizerLogoPicturebox, My.Resources.Resource.AboutForm_ClickHereToVisitMultipleImageResizer)

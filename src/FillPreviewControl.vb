@@ -1,6 +1,6 @@
 Imports System.Drawing.Drawing2D
 Imports System.Drawing.Text
-Imports DalvoRix.IxvalioImageProcessor
+Imports DalvoRix.AcumenImageProcessor
 
 ''' <summary>
 ''' Previews a fill by painting it across the whole control.

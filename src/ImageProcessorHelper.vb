@@ -169,7 +169,7 @@ Class ImageProcessorHelper
         newFileName = newFileName + tempFileExtension
 
         'Get where to save file to
-        tempFullPath = SaveFolder + newFileName
+        tempFullPath = (SaveFolder + newFileName).Replace("\"c, IO.Path.DirectorySeparatorChar)
 
       End With
 

@@ -370,6 +370,7 @@ Friend Class ImageProcessor
                     _processImage = imageBitmap
                     'Load via Unmanaged FreeImage Library
                 ElseIf _processImageFile.Format.FreeImageCanLoad = True And _usingFreeImageLibrary = True Then
+                    _processImageHasPropertyItems = False
                     Try
                         _processImage = FreeImageWrapper.LoadImage(_processImageFile.FullPath)
                     Catch ex As Exception
@@ -425,7 +426,7 @@ Friend Class ImageProcessor
                         ' Items with this id are not written back. Every other captured item is.
                         Case 37724 'Remove Property Item
                         Case Else
-                            _processImage.SetPropertyItem(imagePropertyItem)
+                            Try : _processImage.SetPropertyItem(imagePropertyItem) : Catch ex As NotSupportedException : End Try ' Mono's libgdiplus refuses items here
                     End Select
                 Next
             End If
@@ -468,11 +469,9 @@ Friend Class ImageProcessor
                 Else
                     currentGuess = currentWorkingQuality
                 End If
-                ' The search ends on the first pass that does not raise the lower bound. Example:
-                ' 50 fits (lower bound 50), then 75 is too big, so the lower bound stays 50 and 50
-                ' is saved.
-                If lastCurrentGuessProgress = currentGuess Then Exit While
+                ' The search ends when the bounds meet, so the highest quality that fits is saved.
                 lastCurrentGuessProgress = currentGuess
+                If lastGuess - currentGuess <= 1 Then Exit While
             End While
             ' This re-save guarantees the file on disk matches the chosen quality, not the quality
             ' of the last probe.
@@ -1143,6 +1142,7 @@ Friend Class ImageProcessor
             End Select
             ' RotateFlip works in place. 90 and 270 degree results swap width and height. An enum
             ' value outside the cases leaves RotateNoneFlipNone, so the image is unchanged.
+            If flipRotateMethod = RotateFlipType.RotateNoneFlipX Or flipRotateMethod = RotateFlipType.RotateNoneFlipY Then _processImage.RotateFlip(RotateFlipType.Rotate90FlipX) : flipRotateMethod = If(flipRotateMethod = RotateFlipType.RotateNoneFlipX, RotateFlipType.Rotate90FlipNone, RotateFlipType.Rotate270FlipNone) ' Mono's libgdiplus ignores bare flips; a transpose and a quarter turn make the same flip
             _processImage.RotateFlip(flipRotateMethod)
         Catch ex As Exception
             Throw New ImageProcessorException("FlipRotate Method: Unhandled exception occured")

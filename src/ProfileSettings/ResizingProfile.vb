@@ -2,7 +2,7 @@ Imports System.ComponentModel.Design
 Imports System.Drawing.Design
 Namespace ProfileSettings
 <Serializable()> Friend Class ResizingProfile
-    Private _resizeMethod As ResizingOptionsControl.ResizingMethod = ProfileSettings.ResizingOptionsControl.ResizingMethod.Percentage
+    Private _resizeMethod As ResizingOptionsControl.ResizingMethod = ResizingOptionsControl.ResizingMethod.Percentage
     Private _resizeWidth As Integer = 100
     Private _resizeHeight As Integer = 100
     Private _resizePercentage As Integer = 50

@@ -6,7 +6,7 @@ Namespace ProfileSettings
     Private _textFontFill As New AcumenImageProcessor.Fill
     Private _textFontSetting As New AcumenImageProcessor.Font
     Private _textPositioning As TextOptionsControl.TextPositioningMethod = _
-         ProfileSettings.TextOptionsControl.TextPositioningMethod.XAndYCoordinates
+         TextOptionsControl.TextPositioningMethod.XAndYCoordinates
     Private _textOrientation As AcumenImageProcessor.ImageProcessor.Orientation = AcumenImageProcessor.ImageProcessor.Orientation.Horizontal
     Private _textPosition As AcumenImageProcessor.ImageProcessor.Position = AcumenImageProcessor.ImageProcessor.Position.TopLeft
     Private _textText As String = ""

@@ -33,9 +33,8 @@ Public Class CropAndFillTests
             Dim scale As Double
             Dim theTimer As New Timer With {.Interval = 200}
             AddHandler theTimer.Tick, Sub()
-                                          For Each openForm As Form In Application.OpenForms
-                                              Dim selector As CropAreaSelectionForm = TryCast(openForm, CropAreaSelectionForm)
-                                              If selector IsNot Nothing AndAlso selector.Visible Then
+                                          For Each selector As CropAreaSelectionForm In Application.OpenForms.OfType(Of CropAreaSelectionForm)().ToList()
+                                              If selector.Visible Then
                                                   theTimer.Stop()
                                                   openedOn = New Rectangle(CInt(selector.uiAreaXCoordinateTextbox.Text), CInt(selector.uiAreaYCoordinateTextbox.Text), CInt(selector.uiAreaWidthTextbox.Text), CInt(selector.uiAreaHeightTextbox.Text))
                                                   scale = 400 / selector.uiImagePictureBox.Width

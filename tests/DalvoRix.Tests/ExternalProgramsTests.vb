@@ -1,0 +1,50 @@
+Imports System.IO
+Imports DalvoRix.AcumenImageProcessor
+
+''' <summary>
+''' What the main window hands to other programs: help topics in the built help file, and a listed
+''' image's properties.
+''' </summary>
+Public Class ExternalProgramsTests
+
+    <Fact>
+    Public Sub EveryHelpTopicTheWindowSetsIsAPageOfTheHelpFileBuiltBesideTheProgram()
+        ' The build puts the program and its help file into bin/ at the repository root.
+        Dim programFolder As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../bin"))
+        If Helper.ConfigurationSettings Is Nothing Then Helper.LoadMirConfiguration()
+        Using theForm As New MainForm
+            theForm.Show()
+            Dim helpFile As String = Path.Combine(programFolder, Path.GetFileName(theForm.uiHelpProvider.HelpNamespace.Replace("\", "/")))
+            Dim contents As String = Text.Encoding.ASCII.GetString(File.ReadAllBytes(helpFile))
+            For Each pane As Control In New Control() {theForm, theForm.uiImageFilesControl, theForm.uiSelectImagesControl, theForm.uiProcessingOptionsControl,
+                                                       theForm.uiCroppingOptionsControl, theForm.uiResizingOptionsControl, theForm.uiRotateAndFlipOptionsControl,
+                                                       theForm.uiBorderOptionsControl, theForm.uiTextOptionsControl, theForm.uiImageOverlayOptionsControl,
+                                                       theForm.uiSaveOptionsControl, theForm.uiGoControl, theForm.uiUnProcessedViewImageControl, theForm.uiProcessedViewImageControl}
+                Assert.Contains("/" & theForm.uiHelpProvider.GetHelpKeyword(pane), contents)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PropertiesOnAListedImageShowsThatFilesNameFolderAndSize()
+        Dim fileName As String = Path.Combine(Path.GetTempPath(), "dalvorix-properties-test.png")
+        Using theBitmap As New Bitmap(4, 4)
+            theBitmap.Save(fileName, Imaging.ImageFormat.Png)
+        End Using
+        If Helper.ConfigurationSettings Is Nothing Then Helper.LoadMirConfiguration()
+        Using theForm As New MainForm
+            theForm.Show()
+            theForm.uiImageFilesControl.SelectedImageFiles.Add(New ImageFile(fileName))
+            theForm.uiImageFilesControl.InitializeControl()
+            theForm.uiImageFilesControl.uiImageFileGrid.Rows(0).Selected = True
+            theForm.uiImageFilesControl.uiPropertiesToolStripMenuItem.PerformClick()
+
+            Dim properties As Form = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.Text = "dalvorix-properties-test.png")
+            Dim texts As List(Of String) = properties.Controls(0).Controls.Cast(Of Control)().Select(Function(c) c.Text).ToList()
+            properties.Close()
+            Assert.Contains(Path.GetDirectoryName(fileName), texts)
+            Assert.Contains(New FileInfo(fileName).Length.ToString("N0") & " bytes", texts)
+        End Using
+    End Sub
+
+End Class
