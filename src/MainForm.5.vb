@@ -246,6 +246,28 @@ Partial Friend Class MainForm
         Me.uiHelpProvider.SetHelpKeyword(ctl, url)
     End Sub
 
+    ''' <summary>
+    ''' Mono's HelpProvider does not open help files, so F1 opens the help topic of the focused
+    ''' control, or of the nearest parent that has one.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        If keyData <> Keys.F1 Then
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End If
+        Dim ctl As Control = Me.ActiveControl
+        Do While TypeOf ctl Is ContainerControl AndAlso DirectCast(ctl, ContainerControl).ActiveControl IsNot Nothing
+            ctl = DirectCast(ctl, ContainerControl).ActiveControl
+        Loop
+        Do Until ctl Is Nothing OrElse Me.uiHelpProvider.GetHelpKeyword(ctl) <> ""
+            ctl = ctl.Parent
+        Loop
+        If ctl Is Nothing Then
+            ctl = Me
+        End If
+        Help.ShowHelp(Me, Me.uiHelpProvider.HelpNamespace, Me.uiHelpProvider.GetHelpKeyword(ctl))
+        Return True
+    End Function
+
     Private Sub ChangeLanguage(ByVal tool As Infragistics.Win.UltraWinToolbars.ToolBase)
         If _ignoreLanguageChange Then Exit Sub
         Dim theStateButtonTool As Infragistics.Win.UltraWinToolbars.StateButtonTool = CType(tool, Infragistics.Win.UltraWinToolbars.StateButtonTool)

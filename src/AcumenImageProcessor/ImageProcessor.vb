@@ -426,7 +426,11 @@ Friend Class ImageProcessor
                         ' Items with this id are not written back. Every other captured item is.
                         Case 37724 'Remove Property Item
                         Case Else
-                            Try : _processImage.SetPropertyItem(imagePropertyItem) : Catch ex As NotSupportedException : End Try ' Mono's libgdiplus refuses items here
+                            ' Mono's libgdiplus refuses items on the redrawn image; those are left out.
+                            Try
+                                _processImage.SetPropertyItem(imagePropertyItem)
+                            Catch ex As NotSupportedException
+                            End Try
                     End Select
                 Next
             End If
@@ -470,8 +474,8 @@ Friend Class ImageProcessor
                     currentGuess = currentWorkingQuality
                 End If
                 ' The search ends when the bounds meet, so the highest quality that fits is saved.
-                lastCurrentGuessProgress = currentGuess
                 If lastGuess - currentGuess <= 1 Then Exit While
+                lastCurrentGuessProgress = currentGuess
             End While
             ' This re-save guarantees the file on disk matches the chosen quality, not the quality
             ' of the last probe.
@@ -1142,7 +1146,15 @@ Friend Class ImageProcessor
             End Select
             ' RotateFlip works in place. 90 and 270 degree results swap width and height. An enum
             ' value outside the cases leaves RotateNoneFlipNone, so the image is unchanged.
-            If flipRotateMethod = RotateFlipType.RotateNoneFlipX Or flipRotateMethod = RotateFlipType.RotateNoneFlipY Then _processImage.RotateFlip(RotateFlipType.Rotate90FlipX) : flipRotateMethod = If(flipRotateMethod = RotateFlipType.RotateNoneFlipX, RotateFlipType.Rotate90FlipNone, RotateFlipType.Rotate270FlipNone) ' Mono's libgdiplus ignores bare flips; a transpose and a quarter turn make the same flip
+            ' Mono's libgdiplus leaves the image unchanged for a bare flip, so the same flip is made
+            ' as a transpose followed by a quarter turn.
+            If flipRotateMethod = RotateFlipType.RotateNoneFlipX Then
+                _processImage.RotateFlip(RotateFlipType.Rotate90FlipX)
+                flipRotateMethod = RotateFlipType.Rotate90FlipNone
+            ElseIf flipRotateMethod = RotateFlipType.RotateNoneFlipY Then
+                _processImage.RotateFlip(RotateFlipType.Rotate90FlipX)
+                flipRotateMethod = RotateFlipType.Rotate270FlipNone
+            End If
             _processImage.RotateFlip(flipRotateMethod)
         Catch ex As Exception
             Throw New ImageProcessorException("FlipRotate Method: Unhandled exception occured")

@@ -1,0 +1,101 @@
+Imports System.IO
+Imports DalvoRix.AcumenImageProcessor
+Imports Infragistics.Win.UltraWinToolbars
+
+''' <summary>
+''' The main window as the program starts it: what it keeps across a restart, and Go on the whole
+''' image list.
+''' </summary>
+Public Class StartAndGoTests
+
+    Private Shared Function ShowMainForm() As MainForm
+        Dim theForm As New MainForm
+        theForm.Show()
+        Application.DoEvents()
+        Return theForm
+    End Function
+
+    Private Shared Function LanguageTool(ByVal theForm As MainForm, ByVal key As String) As StateButtonTool
+        Return DirectCast(theForm.uiToolbarManager.Tools(key), StateButtonTool)
+    End Function
+
+    <Fact>
+    Public Sub FolderLanguageAndProfileComeBackAfterARestart()
+        ' A first start, as after /clearconfig.
+        Helper.ClearIsolatedStorage()
+        Helper.LoadMirConfiguration()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "dalvorix-restart-test")
+        Using theForm As MainForm = ShowMainForm()
+            LanguageTool(theForm, "uiLanguageGermanTool").Checked = True
+            Assert.Equal("de", Threading.Thread.CurrentThread.CurrentUICulture.Name)
+            Assert.False(LanguageTool(theForm, "uiLanguageEnglishTool").Checked)
+            Helper.LastFolderForAddImages = folder
+            theForm.uiResizingOptionsControl.uiSizePercentageTextbox.Text = "37"
+            theForm.Close()
+        End Using
+        ' What the program's shutdown and its next start do.
+        Helper.SaveMirConfiguration()
+        Helper.LastFolderForAddImages = ""
+        Helper.LoadMirConfiguration()
+
+        Using theForm As MainForm = ShowMainForm()
+            Assert.True(LanguageTool(theForm, "uiLanguageGermanTool").Checked)
+            Assert.False(LanguageTool(theForm, "uiLanguageEnglishTool").Checked)
+            Assert.Equal(folder, Helper.LastFolderForAddImages)
+            Assert.Equal("37", theForm.uiResizingOptionsControl.uiSizePercentageTextbox.Text)
+
+            LanguageTool(theForm, "uiLanguageEnglishTool").Checked = True
+            theForm.Close()
+        End Using
+        Helper.ClearIsolatedStorage()
+        Helper.LoadMirConfiguration()
+    End Sub
+
+    <Fact>
+    Public Sub GoProcessesEveryListedImageIntoTheOutputFolder()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "dalvorix-go-test")
+        Dim outputFolder As String = Path.Combine(folder, "out")
+        If Directory.Exists(folder) Then Directory.Delete(folder, True)
+        Directory.CreateDirectory(folder)
+        For Each name As String In New String() {"one.png", "two.png"}
+            Using theBitmap As New Bitmap(40, 20)
+                theBitmap.Save(Path.Combine(folder, name), System.Drawing.Imaging.ImageFormat.Png)
+            End Using
+        Next
+        If Helper.ConfigurationSettings Is Nothing Then Helper.LoadMirConfiguration()
+
+        Using theForm As MainForm = ShowMainForm()
+            For Each name As String In New String() {"one.png", "two.png"}
+                theForm.uiImageFilesControl.SelectedImageFiles.Add(New ImageFile(Path.Combine(folder, name)))
+            Next
+            theForm.uiImageFilesControl.InitializeControl()
+            theForm.uiResizingOptionsControl.uiResizingMethodPercentageRadiobutton.Checked = True
+            theForm.uiResizingOptionsControl.uiSizePercentageTextbox.Text = "50"
+            Dim typeBox As ComboBox = theForm.uiSaveOptionsControl.uiProcessedImageFileTypeCombobox
+            typeBox.SelectedIndex = typeBox.Items.Cast(Of String)().ToList().FindIndex(Function(item) item.EndsWith("(*.png)"))
+            theForm.uiSaveOptionsControl.uiProcessedImageOutputFolderRadioButton.Checked = True
+            theForm.uiSaveOptionsControl.uiProcessedImageOutputFolderTextbox.Text = outputFolder
+
+            ' The summary message box is answered as it appears.
+            Dim summaries As New List(Of String)
+            Dim theTimer As New Timer With {.Interval = 200}
+            AddHandler theTimer.Tick, Sub()
+                                          For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(openForm) openForm.GetType().Name = "MessageBoxForm").ToList()
+                                              summaries.Add(box.Text)
+                                              box.Close()
+                                          Next
+                                      End Sub
+            theTimer.Start()
+            theForm.uiGoControl.uiGoButton.PerformClick()
+            theTimer.Dispose()
+
+            Assert.Equal(New String() {DalvoRix.My.Resources.Resource.MeterForm_ImageProcessingSuccess_Title}, summaries.ToArray())
+            For Each name As String In New String() {"one.png", "two.png"}
+                Using result As Image = Image.FromFile(Path.Combine(outputFolder, name))
+                    Assert.Equal(New Size(20, 10), result.Size)
+                End Using
+            Next
+        End Using
+    End Sub
+
+End Class
