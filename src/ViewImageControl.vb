@@ -98,6 +98,12 @@ Friend Class ViewImageControl
                     _processor = New ImageProcessor
             End Select
 
+            ' Mono answers InvokeRequired from the thread that made a control's window, and a
+            ' hidden panel has none until first used, so the windows are made here on this thread.
+            For Each thePanel As Control In New Control() {uiImagePanel, uiErrorPanel, uiNoSelectedImagePanel, uiProcessingPanel, uiOptionsChangedPanel, uiErrorLabel}
+                thePanel.Handle.ToString()
+            Next
+
             DisplayNoSelectionPanel()
 
             ' Runs after _displayStyle is stored because the processing label text depends on it.

@@ -51,6 +51,49 @@ Public Class StartAndGoTests
         Helper.LoadMirConfiguration()
     End Sub
 
+    ''' <summary>
+    ''' Pumps the window's messages until the condition holds or five seconds pass.
+    ''' </summary>
+    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim started As Date = Date.Now
+        Do Until condition() OrElse (Date.Now - started).TotalSeconds > 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return condition()
+    End Function
+
+    <Fact>
+    Public Sub SelectingListedImagesPreviewsEachBeforeAndAfterProcessing()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "dalvorix-preview-test")
+        Directory.CreateDirectory(folder)
+        If Helper.ConfigurationSettings Is Nothing Then Helper.LoadMirConfiguration()
+        Using theForm As MainForm = ShowMainForm()
+            For Each size As Integer In New Integer() {30, 60}
+                Dim fileName As String = Path.Combine(folder, size & ".png")
+                Using theBitmap As New Bitmap(size, size)
+                    theBitmap.Save(fileName, System.Drawing.Imaging.ImageFormat.Png)
+                End Using
+                theForm.uiImageFilesControl.SelectedImageFiles.Add(New ImageFile(fileName))
+            Next
+            theForm.uiImageFilesControl.InitializeControl()
+            Dim grid As Infragistics.Win.UltraWinGrid.UltraGrid = theForm.uiImageFilesControl.uiImageFileGrid
+
+            Dim before As ViewImageControl = theForm.uiUnProcessedViewImageControl
+            Dim after As ViewImageControl = theForm.uiProcessedViewImageControl
+            Dim previous As Image = Nothing
+            ' The second selection reuses the panels that the first one showed.
+            For Each row As Integer In New Integer() {0, 1}
+                grid.Selected.Rows.Clear()
+                grid.Selected.Rows.Add(grid.Rows(row))
+                Dim expected As Integer = If(row = 0, 30, 60)
+                Assert.True(WaitFor(Function() before.uiImagePanel.Visible AndAlso before.uiImagePictureBox.Image IsNot Nothing AndAlso before.uiImagePictureBox.Image.Width = expected))
+                Assert.True(WaitFor(Function() after.uiImagePanel.Visible AndAlso after.uiImagePictureBox.Image IsNot Nothing AndAlso after.uiImagePictureBox.Image IsNot previous))
+                previous = after.uiImagePictureBox.Image
+            Next
+        End Using
+    End Sub
+
     <Fact>
     Public Sub GoProcessesEveryListedImageIntoTheOutputFolder()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "dalvorix-go-test")
