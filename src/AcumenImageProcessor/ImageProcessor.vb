@@ -474,8 +474,8 @@ Friend Class ImageProcessor
                     currentGuess = currentWorkingQuality
                 End If
                 ' The search ends when the bounds meet, so the highest quality that fits is saved.
-                If lastGuess - currentGuess <= 1 Then Exit While
                 lastCurrentGuessProgress = currentGuess
+                If lastGuess - currentGuess <= 1 Then Exit While
             End While
             ' This re-save guarantees the file on disk matches the chosen quality, not the quality
             ' of the last probe.

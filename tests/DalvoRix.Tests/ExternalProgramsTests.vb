@@ -11,9 +11,7 @@ Public Class ExternalProgramsTests
     Public Sub EveryHelpTopicTheWindowSetsIsAPageOfTheHelpFileBuiltBesideTheProgram()
         ' The build puts the program and its help file into bin/ at the repository root.
         Dim programFolder As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../bin"))
-        If Helper.ConfigurationSettings Is Nothing Then Helper.LoadMirConfiguration()
-        Using theForm As New MainForm
-            theForm.Show()
+        Using theForm As MainForm = ShowMainForm()
             Dim helpFile As String = Path.Combine(programFolder, Path.GetFileName(theForm.uiHelpProvider.HelpNamespace.Replace("\", "/")))
             Dim contents As String = Text.Encoding.ASCII.GetString(File.ReadAllBytes(helpFile))
             For Each pane As Control In New Control() {theForm, theForm.uiImageFilesControl, theForm.uiSelectImagesControl, theForm.uiProcessingOptionsControl,
@@ -31,9 +29,7 @@ Public Class ExternalProgramsTests
         Using theBitmap As New Bitmap(4, 4)
             theBitmap.Save(fileName, Imaging.ImageFormat.Png)
         End Using
-        If Helper.ConfigurationSettings Is Nothing Then Helper.LoadMirConfiguration()
-        Using theForm As New MainForm
-            theForm.Show()
+        Using theForm As MainForm = ShowMainForm()
             theForm.uiImageFilesControl.SelectedImageFiles.Add(New ImageFile(fileName))
             theForm.uiImageFilesControl.InitializeControl()
             theForm.uiImageFilesControl.uiImageFileGrid.Rows(0).Selected = True
@@ -42,6 +38,7 @@ Public Class ExternalProgramsTests
             Dim properties As Form = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.Text = "dalvorix-properties-test.png")
             Dim texts As List(Of String) = properties.Controls(0).Controls.Cast(Of Control)().Select(Function(c) c.Text).ToList()
             properties.Close()
+            WaitForPreviews(theForm)
             Assert.Contains(Path.GetDirectoryName(fileName), texts)
             Assert.Contains(New FileInfo(fileName).Length.ToString("N0") & " bytes", texts)
         End Using

@@ -8,17 +8,6 @@ Imports Infragistics.Win.UltraWinToolbars
 Public Class MainWindowTests
 
     ''' <summary>
-    ''' Shows a new main window, so its Load runs as at the program's start.
-    ''' </summary>
-    Private Shared Function ShowMainForm() As MainForm
-        If Helper.ConfigurationSettings Is Nothing Then Helper.LoadMirConfiguration()
-        Dim theForm As New MainForm
-        theForm.Show()
-        Application.DoEvents()
-        Return theForm
-    End Function
-
-    ''' <summary>
     ''' Each pane's control with the key of its View tool.
     ''' </summary>
     Private Shared Function PaneViewTools(ByVal theForm As MainForm) As Dictionary(Of Control, String)

@@ -8,13 +8,6 @@ Imports Infragistics.Win.UltraWinToolbars
 ''' </summary>
 Public Class StartAndGoTests
 
-    Private Shared Function ShowMainForm() As MainForm
-        Dim theForm As New MainForm
-        theForm.Show()
-        Application.DoEvents()
-        Return theForm
-    End Function
-
     Private Shared Function LanguageTool(ByVal theForm As MainForm, ByVal key As String) As StateButtonTool
         Return DirectCast(theForm.uiToolbarManager.Tools(key), StateButtonTool)
     End Function
@@ -31,6 +24,7 @@ Public Class StartAndGoTests
             Assert.False(LanguageTool(theForm, "uiLanguageEnglishTool").Checked)
             Helper.LastFolderForAddImages = folder
             theForm.uiResizingOptionsControl.uiSizePercentageTextbox.Text = "37"
+            WaitForPreviews(theForm)
             theForm.Close()
         End Using
         ' What the program's shutdown and its next start do.
@@ -45,6 +39,7 @@ Public Class StartAndGoTests
             Assert.Equal("37", theForm.uiResizingOptionsControl.uiSizePercentageTextbox.Text)
 
             LanguageTool(theForm, "uiLanguageEnglishTool").Checked = True
+            WaitForPreviews(theForm)
             theForm.Close()
         End Using
         Helper.ClearIsolatedStorage()
@@ -91,6 +86,7 @@ Public Class StartAndGoTests
                 Assert.True(WaitFor(Function() after.uiImagePanel.Visible AndAlso after.uiImagePictureBox.Image IsNot Nothing AndAlso after.uiImagePictureBox.Image IsNot previous))
                 previous = after.uiImagePictureBox.Image
             Next
+            WaitForPreviews(theForm)
         End Using
     End Sub
 
@@ -118,6 +114,7 @@ Public Class StartAndGoTests
             typeBox.SelectedIndex = typeBox.Items.Cast(Of String)().ToList().FindIndex(Function(item) item.EndsWith("(*.png)"))
             theForm.uiSaveOptionsControl.uiProcessedImageOutputFolderRadioButton.Checked = True
             theForm.uiSaveOptionsControl.uiProcessedImageOutputFolderTextbox.Text = outputFolder
+            WaitForPreviews(theForm)
 
             ' The summary message box is answered as it appears.
             Dim summaries As New List(Of String)
@@ -131,6 +128,7 @@ Public Class StartAndGoTests
             theTimer.Start()
             theForm.uiGoControl.uiGoButton.PerformClick()
             theTimer.Dispose()
+            WaitForPreviews(theForm)
 
             Assert.Equal(New String() {DalvoRix.My.Resources.Resource.MeterForm_ImageProcessingSuccess_Title}, summaries.ToArray())
             For Each name As String In New String() {"one.png", "two.png"}

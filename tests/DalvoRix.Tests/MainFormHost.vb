@@ -1,0 +1,28 @@
+Imports System.Reflection
+
+''' <summary>
+''' Opens MainForm as the program's start does, and lets its preview threads end before a test
+''' goes on: one still running when the window is disposed would touch its disposed panels.
+''' </summary>
+Friend Module MainFormHost
+
+    Friend Function ShowMainForm() As MainForm
+        If Helper.ConfigurationSettings Is Nothing Then Helper.LoadMirConfiguration()
+        Dim theForm As New MainForm
+        theForm.Show()
+        WaitForPreviews(theForm)
+        Return theForm
+    End Function
+
+    Friend Sub WaitForPreviews(ByVal theForm As MainForm)
+        Dim workerField As FieldInfo = GetType(ViewImageControl).GetField("_processingThread", BindingFlags.NonPublic Or BindingFlags.Instance)
+        For Each view As ViewImageControl In New ViewImageControl() {theForm.uiUnProcessedViewImageControl, theForm.uiProcessedViewImageControl}
+            Dim worker As Threading.Thread = DirectCast(workerField.GetValue(view), Threading.Thread)
+            Do While worker IsNot Nothing AndAlso worker.IsAlive
+                Application.DoEvents()
+            Loop
+        Next
+        Application.DoEvents()
+    End Sub
+
+End Module
