@@ -24,6 +24,34 @@ Public Class ExternalProgramsTests
     End Sub
 
     <Fact>
+    Public Sub HelpMenuOpensTheHelpFileAndF1OpensTheFocusedPanesPage()
+        ' Mono's Help.ShowHelp starts the program MONO_HELP_VIEWER names with the file and topic.
+        Dim viewer As String = Path.Combine(Path.GetTempPath(), "dalvorix-help-viewer.sh")
+        Dim asked As String = Path.Combine(Path.GetTempPath(), "dalvorix-help-viewer.txt")
+        File.WriteAllText(viewer, "#!/bin/sh" & vbLf & "echo ""$1"" >> " & asked & vbLf)
+        Process.Start("chmod", "+x " & viewer).WaitForExit()
+        File.Delete(asked)
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
+        Try
+            Using theForm As MainForm = ShowMainForm()
+                theForm.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().SelectMany(Function(menu) menu.DropDownItems.Cast(Of ToolStripItem)()).Single(Function(item) item.Name = "uiHelpTool").PerformClick()
+                theForm.uiGoControl.uiGoButton.Focus()
+                Dim f1 As New Message
+                GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(theForm, New Object() {f1, Keys.F1})
+                Dim started As Date = Date.Now
+                Do Until (File.Exists(asked) AndAlso File.ReadAllLines(asked).Length = 2) OrElse (Date.Now - started).TotalSeconds > 5
+                    Threading.Thread.Sleep(50)
+                Loop
+                Dim lines As String() = File.ReadAllLines(asked)
+                Assert.EndsWith("DalvoRix.chm", lines(0))
+                Assert.EndsWith("DalvoRix.chm::/pnlgo.html", lines(1))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PropertiesOnAListedImageShowsThatFilesNameFolderAndSize()
         Dim fileName As String = Path.Combine(Path.GetTempPath(), "dalvorix-properties-test.png")
         Using theBitmap As New Bitmap(4, 4)
