@@ -71,7 +71,6 @@ Partial Class FillSelectionForm
         Me.uiFillStyleRadialGradientRadiobutton.TabIndex = 3
         Me.uiFillStyleRadialGradientRadiobutton.Text = "Radial Gradient"
         Me.uiFillStyleRadialGradientRadiobutton.UseVisualStyleBackColor = True
-        Me.uiFillStyleRadialGradientRadiobutton.Visible = False
         '
         'uiFillStyleLinearGradientRadiobutton
         '

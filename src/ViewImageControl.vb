@@ -143,7 +143,11 @@ Friend Class ViewImageControl
             GC.Collect()
 
             _processingThread = New Thread(AddressOf Me.DoImageProcessingPreview)
-            _processingThread.Start()
+            ' Mono ends the program when an abort lands while a starting thread takes on the
+            ' caller's culture, so the worker starts without the caller's context.
+            Using ExecutionContext.SuppressFlow()
+                _processingThread.Start()
+            End Using
         End Sub
 
         ''' <summary>

@@ -6,7 +6,7 @@ Namespace AcumenImageProcessor
     ''' </summary>
     <Serializable()> Public Class Font
 
-        Private _fontName As String = ""
+        Private _fontName As String = FontFamily.GenericSansSerif.Name
         Private _fontSize As Integer = 12
         Private _fontStyleRegular As Boolean = True
         Private _fontStyleBold As Boolean

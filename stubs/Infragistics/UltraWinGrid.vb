@@ -441,8 +441,11 @@ Namespace Infragistics.Win.UltraWinGrid
       _view.Invalidate()
     End Sub
 
+    ''' <summary>
+    ''' A user's change of the selection; the rows cleared while the grid is torn down are none.
+    ''' </summary>
     Private Sub View_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _view.SelectionChanged
-      If _quiet = 0 Then RaiseEvent AfterSelectChange(Me, New AfterSelectChangeEventArgs)
+      If _quiet = 0 AndAlso Disposing = False AndAlso IsDisposed = False Then RaiseEvent AfterSelectChange(Me, New AfterSelectChangeEventArgs)
     End Sub
 
     ''' <summary>

@@ -72,6 +72,7 @@ Public Class CropAndFillTests
             theForm.uiFillStyleSolidRadiobutton.Checked = True
             Assert.False(theForm.uiColourTwoGroupbox.Enabled)
 
+            Assert.True(theForm.uiFillStyleRadialGradientRadiobutton.Visible)
             theForm.uiFillStyleRadialGradientRadiobutton.Checked = True
 
             Assert.Equal(Fill.FillStyle.RadialGradient, theForm.SelectedFill.Style)
