@@ -472,9 +472,10 @@ Namespace Infragistics.Win.UltraWinDock
         ''' splitter after it.
         ''' </summary>
         Friend Sub Place(ByVal parent As Control, ByVal dock As DockStyle)
+            ' The size goes first: Mono's Dock setter takes the last size set without resizing the window.
+            If dock <> DockStyle.Fill Then _window.Size = _size
             _window.Dock = dock
             If dock <> DockStyle.Fill Then
-                _window.Size = _size
                 _splitter.Dock = dock
                 parent.Controls.Add(_splitter)
             End If
@@ -577,15 +578,15 @@ Namespace Infragistics.Win.UltraWinDock
     End Class
 
     ''' <summary>
-    ''' Shows one pane: a caption bar with its text and a close button, above its control, which
-    ''' scrolls when the window is smaller than the control was designed.
+    ''' Shows one pane: a caption bar with its text and a close button, above its control, whose
+    ''' filling panel scrolls what does not fit in the window.
     ''' </summary>
     Public Class DockableWindow
         Inherits Panel
 
         Private ReadOnly _captionLabel As New Label With {.Dock = DockStyle.Fill, .TextAlign = ContentAlignment.MiddleLeft, .ForeColor = SystemColors.ActiveCaptionText}
         Private ReadOnly _closeButton As New Button With {.Name = "CloseButton", .Dock = DockStyle.Right, .Width = 20, .Text = ChrW(&HD7), .FlatStyle = FlatStyle.Flat}
-        Private ReadOnly _body As New Panel With {.Dock = DockStyle.Fill, .AutoScroll = True}
+        Private ReadOnly _body As New Panel With {.Dock = DockStyle.Fill}
 
         ''' <summary>
         ''' Raised when the close button is clicked.
@@ -617,10 +618,13 @@ Namespace Infragistics.Win.UltraWinDock
         End Property
 
         ''' <summary>
-        ''' Shows the control in the body, filling it.
+        ''' Shows the control in the body, filling it; the panel that fills the control scrolls in
+        ''' both directions, so it still wraps its content to the pane's width.
         ''' </summary>
         Friend Sub Host(ByVal control As Control)
-            _body.AutoScrollMinSize = New Size(0, control.Height)
+            For Each child As Control In control.Controls
+                If child.Dock = DockStyle.Fill AndAlso TypeOf child Is ScrollableControl Then DirectCast(child, ScrollableControl).AutoScroll = True
+            Next
             control.Dock = DockStyle.Fill
             _body.Controls.Add(control)
         End Sub

@@ -125,4 +125,23 @@ Public Class MainWindowTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PanesShownAgainStayWithinTheWindowWhenOneIsHidden()
+        Using theForm As MainForm = ShowMainForm()
+            GetType(MainForm).GetMethod("OpenWindowLayout", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(theForm, New Object() {True, False})
+            ClickTool(theForm, "uiViewHideAllWindowsTool")
+            ClickTool(theForm, "uiViewShowAllWindowsTool")
+            ClickTool(theForm, "uiViewProcessedImageTool")
+            For Each pane As KeyValuePair(Of Control, String) In PaneViewTools(theForm)
+                If IsChecked(theForm, pane.Value) = True Then
+                    ' A pane shown as a tab is measured by its tab control: hidden tab pages have no place.
+                    Dim window As Control = pane.Key.Parent.Parent
+                    If TypeOf window.Parent Is TabPage Then window = window.Parent.Parent
+                    Dim bounds As Rectangle = theForm.RectangleToClient(window.RectangleToScreen(window.ClientRectangle))
+                    Assert.True(bounds.Height > 0 AndAlso theForm.ClientRectangle.Contains(bounds), pane.Value & " " & bounds.ToString())
+                End If
+            Next
+        End Using
+    End Sub
+
 End Class
