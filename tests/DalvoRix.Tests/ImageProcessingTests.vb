@@ -176,6 +176,22 @@ Public Class ImageProcessingTests
     End Sub
 
     <Fact>
+    Public Sub BorderIsPaintedWithARadialFill()
+        Dim profile As Profile = NewProfile(PngEntry, OptionType.Border)
+        With profile.Border
+            .BorderLeft = 10 : .BorderRight = 10 : .BorderTop = 5 : .BorderBottom = -1
+            .BorderFill.Style = Fill.FillStyle.RadialGradient
+        End With
+        Using result As Bitmap = Read(Process(profile, MakeImage("a.png"))(0))
+            ' Colour one (black) at the centre fades to colour two (white) at the corners, so the
+            ' top border is darker at its middle than at either end.
+            Assert.True(result.GetPixel(0, 0).R > 200)
+            Assert.True(result.GetPixel(59, 0).R > 200)
+            Assert.True(result.GetPixel(30, 0).R < result.GetPixel(0, 0).R - 20)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CropKeepsTheArea()
         Dim profile As Profile = NewProfile(PngEntry, OptionType.Crop)
         With profile.Crop
