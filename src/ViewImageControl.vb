@@ -100,8 +100,9 @@ Friend Class ViewImageControl
 
             ' Mono answers InvokeRequired from the thread that made a control's window, and a
             ' hidden panel has none until first used, so the windows are made here on this thread.
+            Dim theHandle As IntPtr
             For Each thePanel As Control In New Control() {uiImagePanel, uiErrorPanel, uiNoSelectedImagePanel, uiProcessingPanel, uiOptionsChangedPanel, uiErrorLabel}
-                thePanel.Handle.ToString()
+                theHandle = thePanel.Handle
             Next
 
             DisplayNoSelectionPanel()
