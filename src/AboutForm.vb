@@ -16,21 +16,21 @@ Friend Class AboutForm
     End Sub
 
     Private Sub uiDevelopedByPicturebox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiDevelopedByPicturebox.Click
-        ' Process.Start hands the URL to the shell, which opens it in the default browser.
-        System.Diagnostics.Process.Start("http://www.vendor.example")
+        ' OpenLink hands the URL to the desktop, which opens it in the default browser.
+        Helper.OpenLink("http://www.vendor.example")
     End Sub
 
     Private Sub uiDevelopedUsingFreeImagePicturebox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiDevelopedUsingFreeImagePicturebox.Click
-        System.Diagnostics.Process.Start("http://freeimage.sourceforge.net/")
+        Helper.OpenLink("http://freeimage.sourceforge.net/")
     End Sub
 
     Private Sub uiDevelopedWithVisualStudioPicturebox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiDevelopedWithVisualStudioPicturebox.Click
-        System.Diagnostics.Process.Start("http://msdn.microsoft.com/vstudio/")
+        Helper.OpenLink("http://msdn.microsoft.com/vstudio/")
     End Sub
 
 
     Private Sub uiMultipleImageResizerLogoPicturebox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiMultipleImageResizerLogoPicturebox.Click
-        System.Diagnostics.Process.Start("http://www.imageresizer.example/")
+        Helper.OpenLink("http://www.imageresizer.example/")
     End Sub
 
 #Region "Resource Form"

@@ -165,6 +165,16 @@ Friend Class CropAreaSelectionForm
 
     End Sub
 
+    Private Sub uiImagePictureBox_Paint(ByVal sender As System.Object, _
+                                        ByVal e As System.Windows.Forms.PaintEventArgs) _
+                                        Handles uiImagePictureBox.Paint
+
+        ' A frame shows the selection between the two drag points, whichever way it was dragged.
+        e.Graphics.DrawRectangle(Pens.Red, Rectangle.FromLTRB(Math.Min(_controlStartPoint.X, _controlEndPoint.X), Math.Min(_controlStartPoint.Y, _controlEndPoint.Y), _
+                                                               Math.Max(_controlStartPoint.X, _controlEndPoint.X), Math.Max(_controlStartPoint.Y, _controlEndPoint.Y)))
+
+    End Sub
+
     Private Sub uiImagePictureBox_MouseUp(ByVal sender As System.Object, _
                                           ByVal e As System.Windows.Forms.MouseEventArgs) _
                                           Handles uiImagePictureBox.MouseUp

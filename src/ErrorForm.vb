@@ -94,7 +94,7 @@ Friend Class ErrorForm
         strEmailTo = strEmailTo & "?"
         strEmailTo = strEmailTo & "subject=Error Report - Multiple Image Resizer .NET " & My.Application.Info.Version.ToString()
         ' The mailto URI opens in the user's default mail handler.
-        Process.Start(strEmailTo)
+        Helper.OpenLink(strEmailTo)
     End Sub
 
     ''' <summary>

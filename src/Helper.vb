@@ -278,6 +278,19 @@ Friend NotInheritable Class Helper
         Return helpFilePath
     End Function
 
+    ''' <summary>
+    ''' Opens a web or mailto link in the desktop's default program.
+    ''' </summary>
+    Public Shared Sub OpenLink(ByVal link As String)
+        ' Mono: Process.Start(link) fails for web and mailto links, so on Unix the link is handed to
+        ' xdg-open, the desktop's opener.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & link & """")
+        Else
+            System.Diagnostics.Process.Start(link)
+        End If
+    End Sub
+
     Public Shared Sub LoadMirConfiguration()
         Try
             ' Any load failure, including a damaged file, is treated as a missing file, and

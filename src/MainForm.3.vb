@@ -85,7 +85,7 @@ Partial Class MainForm
             Case "uiCheckForUpdatesTool"
                 UpdateCheckerWrapper.CheckForUpdates("Multiple Image Resizer .NET")
             Case "uiPurchaseCommercialLicenseTool"
-                Diagnostics.Process.Start("http://www.productsite.example/commercial.aspx")
+                Helper.OpenLink("http://www.productsite.example/commercial.aspx")
             ' Each language tool passes itself to ChangeLanguage. A new language needs its key
             ' here and a tool with that key on the toolbar, or its click is ignored.
             Case "uiLanguageEnglishTool", "uiLanguageSpanishTool", "uiLanguageDutchTool", "uiLanguageDanishTool", "uiLanguageFrenchTool", "uiLanguagePortugueseTool", "uiLanguageCzechTool", "uiLanguageGalicianTool", "uiLanguageGermanTool", "uiLanguageItalianTool", "uiLanguageHungarianTool", "uiLanguageSwedishTool", "uiLanguageBulgarianTool", "uiLanguageGreekTool", "uiLanguageCatalanTool", "uiLanguagePolishTool", "uiLanguageTurkishTool" 'language menu tool clicked

@@ -75,7 +75,7 @@ Partial Friend Class MainForm
         '
         'uiDockManager: each pane's key is the name of its control
         '
-        DockAreaPane1.Size = New System.Drawing.Size(280, 0)
+        DockAreaPane1.Size = New System.Drawing.Size(322, 0)
         DockAreaPane1.Panes.AddRange(New DockableControlPane() { _
             New DockableControlPane("uiSelectImagesControl", "Select Images", Me.uiSelectImagesControl) With {.Size = New System.Drawing.Size(0, 190)}, _
             New DockableControlPane("uiProcessingOptionsControl", "Processing Options", Me.uiProcessingOptionsControl) With {.Size = New System.Drawing.Size(0, 240)}, _

@@ -32,7 +32,7 @@ Friend Class SupportForm
     'Multiple Image Resizer logo click event to open web site
     Private Sub uiMultipleImageResizerLogoPicturebox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiMultipleImageResizerLogoPicturebox.Click
         ' Same target as the website link label; keep the two in step.
-        System.Diagnostics.Process.Start("http://www.product.example/")
+        Helper.OpenLink("http://www.product.example/")
     End Sub
 
     'Multiple Image Resizer email labellink sends request to support
@@ -46,17 +46,17 @@ Friend Class SupportForm
         supportEmailString += "?"
         'Specifying the subject
         supportEmailString += "subject=Support Request - Multiple Image Resizer .NET " + My.Application.Info.Version.ToString
-        System.Diagnostics.Process.Start(supportEmailString)
+        Helper.OpenLink(supportEmailString)
     End Sub
 
     'Multiple Image Resizer web site link
     Private Sub uiWebSiteLinklabel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiWebSiteLinklabel.Click
-        System.Diagnostics.Process.Start("http://www.product.example/")
+        Helper.OpenLink("http://www.product.example/")
     End Sub
 
     'Developer logo click event to open web site
     Private Sub uiDevelopedByPicturebox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiDevelopedByPicturebox.Click
-        System.Diagnostics.Process.Start("http://www.vendor.example")
+        Helper.OpenLink("http://www.vendor.example")
     End Sub
 
     'Resourcing the SupportForm

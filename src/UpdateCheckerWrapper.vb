@@ -15,6 +15,10 @@ Friend NotInheritable Class UpdateCheckerWrapper
 
 #End Region
 
+    ' Mono: every managed process is named mono-sgen, so the checker this program started is kept
+    ' and counts as running until it exits.
+    Private Shared _updateCheckerProcess As Process
+
 #Region " Private Constructors "
 
     Private Sub New()
@@ -92,7 +96,7 @@ Friend NotInheritable Class UpdateCheckerWrapper
 
 
         Try
-            Process.Start(updateCheckerPath, allArguments)
+            _updateCheckerProcess = Process.Start(updateCheckerPath, allArguments)
         Catch ex As SystemException
             Throw
         End Try
@@ -106,6 +110,10 @@ Friend NotInheritable Class UpdateCheckerWrapper
     ''' True if updatechecker is already running, false if not.
     ''' </returns>
     Public Shared Function IsUpdateCheckerAlreadyRunning() As Boolean
+
+        If _updateCheckerProcess IsNot Nothing AndAlso Not _updateCheckerProcess.HasExited Then
+            Return True
+        End If
 
         ' Getting all active processes
         Dim activeProcesses() As Process = Process.GetProcesses()

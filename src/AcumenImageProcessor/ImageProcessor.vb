@@ -385,6 +385,9 @@ Friend Class ImageProcessor
                 ' the 32bpp copy is left. SetResolutionToOriginal and the FreeImage TIFF bit depth
                 ' depend on these values.
                 _processImageOriginalResolution = _processImage.HorizontalResolution
+                ' Mono: libgdiplus reports 0 for an image that stores no resolution, where GDI+ on
+                ' Windows reports 96.
+                If _processImageOriginalResolution = 0 Then _processImageOriginalResolution = 96
                 _processImageOriginalPixelFormat = _processImage.PixelFormat
                 'Change Resolution to 96 dpi
                 imageGraphics = Nothing

@@ -12,7 +12,7 @@ Public Class CropAndFillTests
     End Sub
 
     <Fact>
-    Public Sub CropSelectorOpensOnTypedAreaAndReturnsTheDraggedArea()
+    Public Sub CropSelectorOpensOnTypedAreaFramesTheDragAndReturnsTheDraggedArea()
         Dim imagePath As String = Path.Combine(Path.GetTempPath(), "dalvorix-crop-test.png")
         Using theBitmap As New Bitmap(400, 300)
             theBitmap.Save(imagePath, System.Drawing.Imaging.ImageFormat.Png)
@@ -31,6 +31,7 @@ Public Class CropAndFillTests
             Dim openedOn As Rectangle
             Dim dragged As Rectangle
             Dim scale As Double
+            Dim frame As Color() = Nothing
             Dim theTimer As New Timer With {.Interval = 200}
             AddHandler theTimer.Tick, Sub()
                                           For Each selector As CropAreaSelectionForm In Application.OpenForms.OfType(Of CropAreaSelectionForm)().ToList()
@@ -41,6 +42,10 @@ Public Class CropAndFillTests
                                                   RaiseMouse(selector.uiImagePictureBox, "OnMouseDown", New Point(10, 10))
                                                   RaiseMouse(selector.uiImagePictureBox, "OnMouseMove", New Point(60, 40))
                                                   RaiseMouse(selector.uiImagePictureBox, "OnMouseUp", New Point(60, 40))
+                                                  Using painted As New Bitmap(selector.uiImagePictureBox.Width, selector.uiImagePictureBox.Height), canvas As Graphics = Graphics.FromImage(painted)
+                                                      GetType(Control).GetMethod("OnPaint", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(selector.uiImagePictureBox, New Object() {New PaintEventArgs(canvas, New Rectangle(Point.Empty, painted.Size))})
+                                                      frame = New Color() {painted.GetPixel(10, 25), painted.GetPixel(35, 40), painted.GetPixel(35, 25)}
+                                                  End Using
                                                   dragged = selector.CropRectangle
                                                   selector.uiOkButton.PerformClick()
                                               End If
@@ -55,6 +60,11 @@ Public Class CropAndFillTests
             Assert.InRange(openedOn.X, 100 - tolerance, 100 + tolerance)
             Assert.InRange(openedOn.Width, 200 - tolerance, 200 + tolerance)
             Assert.InRange(openedOn.Bottom, 180 - 2 * tolerance, 180 + 2 * tolerance)
+
+            ' The dragged area is framed; inside the frame the image shows.
+            Assert.Equal(Color.Red.ToArgb(), frame(0).ToArgb())
+            Assert.Equal(Color.Red.ToArgb(), frame(1).ToArgb())
+            Assert.NotEqual(Color.Red.ToArgb(), frame(2).ToArgb())
 
             ' The dragged area comes back into the panel's boxes, in image pixels.
             Assert.InRange(dragged.Width, CInt(50 * scale) - tolerance, CInt(50 * scale) + tolerance)

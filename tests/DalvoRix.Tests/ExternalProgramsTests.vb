@@ -34,7 +34,7 @@ Public Class ExternalProgramsTests
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
         Try
             Using theForm As MainForm = ShowMainForm()
-                theForm.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().SelectMany(Function(menu) menu.DropDownItems.Cast(Of ToolStripItem)()).Single(Function(item) item.Name = "uiHelpTool").PerformClick()
+                ClickTool(theForm, "uiHelpTool")
                 theForm.uiGoControl.uiGoButton.Focus()
                 Dim f1 As New Message
                 GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(theForm, New Object() {f1, Keys.F1})
@@ -48,6 +48,46 @@ Public Class ExternalProgramsTests
             End Using
         Finally
             Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Nothing)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PurchaseOnTheHelpMenuHandsItsLinkToTheDesktopOpener()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "dalvorix-opener")
+        Dim asked As String = Path.Combine(folder, "asked.txt")
+        Directory.CreateDirectory(folder)
+        File.WriteAllText(Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$# $1"" >> " & asked & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(folder, "xdg-open")).WaitForExit()
+        File.Delete(asked)
+        Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", folder & ":" & searchPath)
+        Try
+            Using theForm As MainForm = ShowMainForm()
+                ClickTool(theForm, "uiPurchaseCommercialLicenseTool")
+                Dim started As Date = Date.Now
+                Do Until File.Exists(asked) OrElse (Date.Now - started).TotalSeconds > 5
+                    Threading.Thread.Sleep(50)
+                Loop
+                Assert.Equal(New String() {"1 http://www.productsite.example/commercial.aspx"}, File.ReadAllLines(asked))
+            End Using
+        Finally
+            Environment.SetEnvironmentVariable("PATH", searchPath)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AStartedUpdateCheckerCountsAsRunningUntilItExits()
+        ' Under Mono every managed program is named mono-sgen, so the started checker is what counts.
+        Dim checkerField As Reflection.FieldInfo = GetType(UpdateCheckerWrapper).GetField("_updateCheckerProcess", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        Dim checker As Process = Process.Start("sleep", "30")
+        checkerField.SetValue(Nothing, checker)
+        Try
+            Assert.True(UpdateCheckerWrapper.IsUpdateCheckerAlreadyRunning())
+            checker.Kill()
+            checker.WaitForExit()
+            Assert.False(UpdateCheckerWrapper.IsUpdateCheckerAlreadyRunning())
+        Finally
+            checkerField.SetValue(Nothing, Nothing)
         End Try
     End Sub
 

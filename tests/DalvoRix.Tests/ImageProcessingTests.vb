@@ -266,10 +266,13 @@ Public Class ImageProcessingTests
         Assert.True(sizes(0) < sizes(1))
     End Sub
 
-    <Fact(Skip:="Mono's libgdiplus writes no EXIF to a JPEG and refuses SetPropertyItem on the processor's redrawn bitmap")>
-    Public Sub JpegKeepsTheMetadata()
-        Using saved As Bitmap = Read(Process(NewProfile(Nothing), MakeDatedTiff("a.tif"))(0))
-            Assert.Equal("2021:05:06 07:08:09" & vbNullChar, Text.Encoding.ASCII.GetString(saved.GetPropertyItem(&H132).Value))
+    <Fact>
+    Public Sub JpegThatStoresNoResolutionIsSavedKeepingTheOriginalResolution()
+        ' Mono's encoder writes a JPEG with no density units, which reads as 0 dpi.
+        Dim profile As Profile = NewProfile(Nothing)
+        profile.Save.SaveResolutionMethod = SaveOptionsControl.ResolutionMethod.MaintainOriginal
+        Using result As Bitmap = Read(Process(profile, MakeImage("a.jpg"))(0))
+            Assert.Equal(New Size(40, 20), result.Size)
         End Using
     End Sub
 

@@ -14,6 +14,15 @@ Friend Module MainFormHost
         Return theForm
     End Function
 
+    ''' <summary>
+    ''' Clicks the item of a tool in its menu of the menu bar.
+    ''' </summary>
+    Friend Sub ClickTool(ByVal theForm As MainForm, ByVal key As String)
+        Dim items As IEnumerable(Of ToolStripItem) = theForm.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().SelectMany(Function(menu) menu.DropDownItems.Cast(Of ToolStripItem)())
+        items.Single(Function(item) item.Name = key).PerformClick()
+        Application.DoEvents()
+    End Sub
+
     Friend Sub WaitForPreviews(ByVal theForm As MainForm)
         Dim workerField As FieldInfo = GetType(ViewImageControl).GetField("_processingThread", BindingFlags.NonPublic Or BindingFlags.Instance)
         For Each view As ViewImageControl In New ViewImageControl() {theForm.uiUnProcessedViewImageControl, theForm.uiProcessedViewImageControl}

@@ -21,15 +21,6 @@ Public Class MainWindowTests
     End Function
 
     ''' <summary>
-    ''' Clicks the item of a tool in its menu of the menu bar.
-    ''' </summary>
-    Private Shared Sub ClickTool(ByVal theForm As MainForm, ByVal key As String)
-        Dim items As IEnumerable(Of ToolStripItem) = theForm.MainMenuStrip.Items.Cast(Of ToolStripMenuItem)().SelectMany(Function(menu) menu.DropDownItems.Cast(Of ToolStripItem)())
-        items.Single(Function(item) item.Name = key).PerformClick()
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>
     ''' Whether a state button tool is ticked.
     ''' </summary>
     Private Shared Function IsChecked(ByVal theForm As MainForm, ByVal key As String) As Boolean
@@ -115,13 +106,15 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub RestoringTheDefaultLayoutOpensEveryPane()
+    Public Sub RestoringTheDefaultLayoutOpensEveryPaneAndShowsTheProcessingOptionsButtons()
         Using theForm As MainForm = ShowMainForm()
+            Assert.False(theForm.uiProcessingOptionsControl.uiFlowLayoutPanel.HorizontalScroll.Visible)
             ClickTool(theForm, "uiViewHideAllWindowsTool")
             ' The tool asks for confirmation first; the restore itself is what follows a Yes.
             GetType(MainForm).GetMethod("OpenWindowLayout", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(theForm, New Object() {True, False})
             AssertAllPanes(theForm, False)
             Assert.True(theForm.Contains(theForm.uiSelectImagesControl) AndAlso theForm.uiSelectImagesControl.Visible)
+            Assert.False(theForm.uiProcessingOptionsControl.uiFlowLayoutPanel.HorizontalScroll.Visible)
         End Using
     End Sub
 
