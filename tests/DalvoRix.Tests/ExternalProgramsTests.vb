@@ -2,10 +2,19 @@ Imports System.IO
 Imports DalvoRix.AcumenImageProcessor
 
 ''' <summary>
-''' What the main window hands to other programs: help topics in the built help file, and a listed
-''' image's properties.
+''' What the main window hands to other programs: help topics in the built help file, a listed
+''' image's properties, web links and the update checker.
 ''' </summary>
 Public Class ExternalProgramsTests
+
+    ''' <summary>
+    ''' Writes a shell program that appends the echoed words to the log, which starts empty.
+    ''' </summary>
+    Private Shared Sub WriteLoggingProgram(ByVal program As String, ByVal words As String, ByVal log As String)
+        File.WriteAllText(program, "#!/bin/sh" & vbLf & "echo " & words & " >> " & log & vbLf)
+        Process.Start("chmod", "+x " & program).WaitForExit()
+        File.Delete(log)
+    End Sub
 
     <Fact>
     Public Sub EveryHelpTopicTheWindowSetsIsAPageOfTheHelpFileBuiltBesideTheProgram()
@@ -28,9 +37,7 @@ Public Class ExternalProgramsTests
         ' Mono's Help.ShowHelp starts the program MONO_HELP_VIEWER names with the file and topic.
         Dim viewer As String = Path.Combine(Path.GetTempPath(), "dalvorix-help-viewer.sh")
         Dim asked As String = Path.Combine(Path.GetTempPath(), "dalvorix-help-viewer.txt")
-        File.WriteAllText(viewer, "#!/bin/sh" & vbLf & "echo ""$1"" >> " & asked & vbLf)
-        Process.Start("chmod", "+x " & viewer).WaitForExit()
-        File.Delete(asked)
+        WriteLoggingProgram(viewer, """$1""", asked)
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", viewer)
         Try
             Using theForm As MainForm = ShowMainForm()
@@ -38,10 +45,7 @@ Public Class ExternalProgramsTests
                 theForm.uiGoControl.uiGoButton.Focus()
                 Dim f1 As New Message
                 GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(theForm, New Object() {f1, Keys.F1})
-                Dim started As Date = Date.Now
-                Do Until (File.Exists(asked) AndAlso File.ReadAllLines(asked).Length = 2) OrElse (Date.Now - started).TotalSeconds > 5
-                    Threading.Thread.Sleep(50)
-                Loop
+                WaitFor(Function() File.Exists(asked) AndAlso File.ReadAllLines(asked).Length = 2)
                 Dim lines As String() = File.ReadAllLines(asked)
                 Assert.EndsWith("DalvoRix.chm", lines(0))
                 Assert.EndsWith("DalvoRix.chm::/pnlgo.html", lines(1))
@@ -56,18 +60,13 @@ Public Class ExternalProgramsTests
         Dim folder As String = Path.Combine(Path.GetTempPath(), "dalvorix-opener")
         Dim asked As String = Path.Combine(folder, "asked.txt")
         Directory.CreateDirectory(folder)
-        File.WriteAllText(Path.Combine(folder, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$# $1"" >> " & asked & vbLf)
-        Process.Start("chmod", "+x " & Path.Combine(folder, "xdg-open")).WaitForExit()
-        File.Delete(asked)
+        WriteLoggingProgram(Path.Combine(folder, "xdg-open"), """$# $1""", asked)
         Dim searchPath As String = Environment.GetEnvironmentVariable("PATH")
         Environment.SetEnvironmentVariable("PATH", folder & ":" & searchPath)
         Try
             Using theForm As MainForm = ShowMainForm()
                 ClickTool(theForm, "uiPurchaseCommercialLicenseTool")
-                Dim started As Date = Date.Now
-                Do Until File.Exists(asked) OrElse (Date.Now - started).TotalSeconds > 5
-                    Threading.Thread.Sleep(50)
-                Loop
+                WaitFor(Function() File.Exists(asked))
                 Assert.Equal(New String() {"1 http://www.productsite.example/commercial.aspx"}, File.ReadAllLines(asked))
             End Using
         Finally

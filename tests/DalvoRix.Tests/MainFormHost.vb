@@ -23,6 +23,18 @@ Friend Module MainFormHost
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' Pumps the window's messages until the condition holds or five seconds pass.
+    ''' </summary>
+    Friend Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
+        Dim started As Date = Date.Now
+        Do Until condition() OrElse (Date.Now - started).TotalSeconds > 5
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+        Return condition()
+    End Function
+
     Friend Sub WaitForPreviews(ByVal theForm As MainForm)
         Dim workerField As FieldInfo = GetType(ViewImageControl).GetField("_processingThread", BindingFlags.NonPublic Or BindingFlags.Instance)
         For Each view As ViewImageControl In New ViewImageControl() {theForm.uiUnProcessedViewImageControl, theForm.uiProcessedViewImageControl}

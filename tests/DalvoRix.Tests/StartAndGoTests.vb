@@ -46,18 +46,6 @@ Public Class StartAndGoTests
         Helper.LoadMirConfiguration()
     End Sub
 
-    ''' <summary>
-    ''' Pumps the window's messages until the condition holds or five seconds pass.
-    ''' </summary>
-    Private Shared Function WaitFor(ByVal condition As Func(Of Boolean)) As Boolean
-        Dim started As Date = Date.Now
-        Do Until condition() OrElse (Date.Now - started).TotalSeconds > 5
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-        Return condition()
-    End Function
-
     <Fact>
     Public Sub SelectingListedImagesPreviewsEachBeforeAndAfterProcessing()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "dalvorix-preview-test")
