@@ -342,7 +342,7 @@ Friend Class ImageProcessor
     End Sub
 
     Public Sub Load()
-        Dim imageFileStream As IO.FileStream
+        Dim imageFileStream As IO.FileStream = Nothing
         Dim imageBitmap As Bitmap
         Dim imageGraphics As Graphics
         Dim imageProcessBitmap As Bitmap
@@ -365,8 +365,6 @@ Friend Class ImageProcessor
                     Else
                         _processImageHasPropertyItems = False
                     End If
-                    imageFileStream.Close()
-                    imageFileStream = Nothing
                     _processImage = imageBitmap
                     'Load via Unmanaged FreeImage Library
                 ElseIf _processImageFile.Format.FreeImageCanLoad = True And _usingFreeImageLibrary = True Then
@@ -403,12 +401,18 @@ Friend Class ImageProcessor
                 ' Giving an explicit width and height draws the source at its pixel size whatever
                 ' its DPI, so the copy has exactly the same pixel dimensions.
                 imageGraphics.DrawImage(_processImage, 0, 0, _processImage.Width, _processImage.Height)
+                imageGraphics.Dispose()
+                _processImage.Dispose()
                 _processImage = imageProcessBitmap
             Else
                 Throw New ImageProcessorException("Load Method: Cannot load as the selected format can not be loaded natively or loaded via FreeImage support")
             End If
         Catch ex As Exception
             Throw New ImageProcessorException("Load Method: Unhandled exception occured")
+        Finally
+            ' GDI+ reads a bitmap from its stream until the bitmap is drawn, so the stream is closed
+            ' only after the redraw above, or after a failed load.
+            If imageFileStream IsNot Nothing Then imageFileStream.Close()
         End Try
     End Sub
 
@@ -497,7 +501,7 @@ Friend Class ImageProcessor
         If ValidateImageFileNameAndCreateOutputFolder(imageFileName) = False Then Throw New ImageProcessorException("SaveTiff Method: Failed to validate image file name and/or create output folder")
         'TIFF Save Compression Settings
         'http://www.awaresystems.be/imaging/tiff/tifftags/compression.html
-        If _usingFreeImageLibrary = True And _processImageFile.Format.Format = SupportedImageFileFormat.Tiff Then
+        If _usingFreeImageLibrary = True AndAlso _processImageFile IsNot Nothing AndAlso _processImageFile.Format.Format = SupportedImageFileFormat.Tiff Then
             Try
                 'FreeImage compatible LZW Compression Method
                 If useLzwCompression = True Then
@@ -585,6 +589,9 @@ Friend Class ImageProcessor
                             icoStream.Close()
                         Case Else 'Bmp, Emf, Exif, Gif, Png, Wmf
                             dotNetImageFormat = ConvertSupportedImageFileFormatToDotNetImageFormat(saveImageFormat.Format)
+                            ' GDI+ has no encoder for Emf, Exif or Wmf, and would write PNG data under
+                            ' their names.
+                            If Array.Exists(ImageCodecInfo.GetImageEncoders, Function(codec) codec.FormatID = dotNetImageFormat.Guid) = False Then Throw New ImageProcessorException("Save Method: No encoder for the selected format")
                             CType(_processImage, Bitmap).Save(imageFileName, dotNetImageFormat)
                     End Select
                     'Save via Unmanaged FreeImage Library
@@ -638,6 +645,7 @@ Friend Class ImageProcessor
             resizeGraphics.TextRenderingHint = _processingTextRenderHint
             'Resample Image
             resizeGraphics.DrawImage(_processImage, New Rectangle(0, 0, newSize.Width, newSize.Height), New Rectangle(0, 0, _processImage.Width, _processImage.Height), GraphicsUnit.Pixel)
+            _processImage.Dispose()
             _processImage = resizedBitmap
             resizeGraphics.Dispose()
         Catch ex As Exception
@@ -1003,7 +1011,7 @@ Friend Class ImageProcessor
         Dim textWorking As String = originalText
         ' Matches $(Name) or $(Name, "format"). Spaces inside the parentheses are allowed. The
         ' comma is optional, and $() with an empty name also matches.
-        Dim found As MatchCollection = New Regex("(?<specialflag>[$][(][ ]*(?<flagname>\w*)[ ]*[)])|(?<specialflag>[$][(][ ]*(?<flagname>\w*)[ ]*[,]*[ ]*[""](?<formatting>.*)[""][ ]*[)])", RegexOptions.IgnoreCase).Matches(originalText)
+        Dim found As MatchCollection = New Regex("(?<specialflag>[$][(][ ]*(?<flagname>\w*)[ ]*[)])|(?<specialflag>[$][(][ ]*(?<flagname>\w*)[ ]*[,]*[ ]*[""](?<formatting>.*?)[""][ ]*[)])", RegexOptions.IgnoreCase).Matches(originalText)
         'Parse each Regex Occurance, and clean each row
         If found.Count > 0 Then
             For Each flag As Match In found
@@ -1084,6 +1092,7 @@ Friend Class ImageProcessor
             borderGraphics.FillRectangle(borderBrush, overallBorderRectangle)
             'Draw Image
             borderGraphics.DrawImage(_processImage, New Rectangle(left, top, _processImage.Width, _processImage.Height))
+            _processImage.Dispose()
             _processImage = borderBitmap
             borderGraphics.Dispose()
         Catch ex As Exception
@@ -1182,6 +1191,7 @@ Friend Class ImageProcessor
             cropGraphics.TextRenderingHint = _processingTextRenderHint
             ''Crop
             cropGraphics.DrawImage(_processImage, 0, 0, cropArea, GraphicsUnit.Pixel)
+            _processImage.Dispose()
             _processImage = croppedBitmap
             cropGraphics.Dispose()
         Catch ex As Exception

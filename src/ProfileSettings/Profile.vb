@@ -102,7 +102,7 @@ Namespace ProfileSettings
             Else
                 stream = New System.IO.FileStream(fileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             End If
-        Catch ex As System.IO.IOException
+        Catch ex As Exception When TypeOf ex Is System.IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
             System.Threading.Thread.CurrentThread.CurrentCulture = uiCulture
 
             Return False
@@ -153,15 +153,18 @@ Namespace ProfileSettings
             Else
                 stream = New System.IO.FileStream(fileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             End If
-        Catch ex As System.IO.IOException
+        Catch ex As Exception When TypeOf ex Is System.IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
             System.Threading.Thread.CurrentThread.CurrentCulture = uiCulture
             Return Nothing
         End Try
 
         formatter = New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+        ' Every type named in the stream is checked by the binder before it is created.
+        formatter.Binder = New ProfileBinder
         settings = Nothing
         Try
-            settings = DirectCast(formatter.Deserialize(stream), Profile)
+            ' A file that holds another type gives Nothing, as a failed read does.
+            settings = TryCast(formatter.Deserialize(stream), Profile)
         Catch ex As System.Runtime.Serialization.SerializationException
             ' do nothing
         Finally
@@ -173,5 +176,23 @@ Namespace ProfileSettings
 
         Return settings
     End Function
+
+    ' Only this program's own types, and the framework types that a profile holds, may be read back.
+    Private NotInheritable Class ProfileBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+
+        Public Overrides Function BindToType(ByVal assemblyName As String, ByVal typeName As String) As Type
+            Dim allowedTypes() As Type = {GetType(String), GetType(System.Collections.ArrayList), GetType(Color), GetType(Drawing2D.HatchStyle)}
+            For Each allowedType As Type In allowedTypes
+                If allowedType.FullName = typeName Then
+                    Return allowedType
+                End If
+            Next
+            ' As in the configuration's binder, the assembly name in the stream is not checked.
+            Dim ownType As Type = GetType(Profile).Assembly.GetType(typeName)
+            If ownType Is Nothing Then Throw New System.Runtime.Serialization.SerializationException("Unexpected type in profile: " & typeName)
+            Return ownType
+        End Function
+    End Class
 End Class
 End Namespace

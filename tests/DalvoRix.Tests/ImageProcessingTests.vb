@@ -209,10 +209,10 @@ Public Class ImageProcessingTests
         Dim source As String = MakeDatedTiff("snap.tif")
         Dim profile As Profile = NewProfile(PngEntry, OptionType.Text)
         profile.Text.TextFontFill.ColorOne = Color.White
-        profile.Text.TextText = "$(OriginalFileNameNoExt) $(datetime, ""dd.MM.yyyy"")"
+        profile.Text.TextText = "$(OriginalFileNameNoExt) $(datetime, ""dd.MM.yyyy"") $(datetime, ""HH:mm"")"
         Dim withPlaceholders As String = IO.Path.Combine(_folder, "first.png")
         IO.File.Move(Process(profile, source)(0), withPlaceholders)
-        profile.Text.TextText = "snap 06.05.2021"
+        profile.Text.TextText = "snap 06.05.2021 07:08"
         Using placed As Bitmap = Read(withPlaceholders), literal As Bitmap = Read(Process(profile, source)(0)), plain As Bitmap = Read(source)
             Dim inked As Integer = 0
             For x As Integer = 0 To 159
@@ -286,6 +286,20 @@ Public Class ImageProcessingTests
             Assert.Equal(tagValue, CInt(BitConverter.ToUInt16(result.GetPropertyItem(259).Value, 0)))
             Assert.Equal(Color.Yellow.ToArgb(), result.GetPixel(35, 15).ToArgb())
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub SaveWritesNoPngUnderAMetafileNameAndSavesAnImageThatWasNotLoaded()
+        Dim profile As Profile = NewProfile("Enhanced Windows Metafile (*.emf)")
+        Assert.Throws(Of ImageProcessorException)(Sub() Process(profile, MakeImage("a.png")))
+        Assert.Empty(IO.Directory.GetFiles(profile.Save.SaveOutputFolder))
+        ' An image handed to the processor without a file, as its public property allows.
+        Dim tiff As String = IO.Path.Combine(_folder, "given.tif")
+        Using processor As New ImageProcessor
+            processor.ProcessImage = New Bitmap(4, 4)
+            processor.SaveTiff(tiff, True)
+        End Using
+        Assert.True(IO.File.Exists(tiff))
     End Sub
 
     <Fact>

@@ -46,6 +46,41 @@ Public Class StartAndGoTests
         Helper.LoadMirConfiguration()
     End Sub
 
+    ''' <summary>
+    ''' Another program's object: reading it back is refused before it is made.
+    ''' </summary>
+    <Serializable()>
+    Public Class NotAProfile
+        Public Shared Made As Boolean
+        <Runtime.Serialization.OnDeserialized()>
+        Private Sub Deserialized(ByVal context As Runtime.Serialization.StreamingContext)
+            Made = True
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub ProfileFilesThatCannotBeReadOrWrittenFailAndKeepTheCulture()
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+        Dim file As String = Path.Combine(Path.GetTempPath(), "dalvorix-profile-test.mirp")
+        Try
+            ' Files that hold another kind of object, then a folder, which can't be opened as a file.
+            For Each other As Object In New Object() {New NotAProfile, New ProfileSettings.CropProfile}
+                Using stream As FileStream = IO.File.Create(file)
+                    Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(stream, other)
+                End Using
+                Assert.Null(ProfileSettings.Profile.LoadProfile(file, False))
+            Next
+            Assert.False(NotAProfile.Made)
+            Assert.Null(ProfileSettings.Profile.LoadProfile(Path.GetTempPath(), False))
+            Assert.False(ProfileSettings.Profile.SaveProfile(Path.GetTempPath(), False, New ProfileSettings.Profile))
+            Assert.Equal("de-DE", Threading.Thread.CurrentThread.CurrentCulture.Name)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub SelectingListedImagesPreviewsEachBeforeAndAfterProcessing()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "dalvorix-preview-test")
