@@ -310,13 +310,15 @@ Friend Class CropAreaSelectionForm
 
         End If
 
-        ' Only X and Y are clamped at 0. Width and height are kept, so a box dragged past the left
-        ' or top edge keeps its full size.
+        ' X and Y are clamped at 0, and width and height lose the part past the left or top edge,
+        ' so a box dragged past an edge keeps only the area inside the picture.
         If myNonZoomedRealPoints.X < 0 Then
+            myNonZoomedRealPoints.Width = Math.Max(myNonZoomedRealPoints.Right, 0)
             myNonZoomedRealPoints.X = 0
         End If
 
         If myNonZoomedRealPoints.Y < 0 Then
+            myNonZoomedRealPoints.Height = Math.Max(myNonZoomedRealPoints.Bottom, 0)
             myNonZoomedRealPoints.Y = 0
         End If
 

@@ -30,6 +30,7 @@ Public Class CropAndFillTests
 
             Dim openedOn As Rectangle
             Dim dragged As Rectangle
+            Dim pastLeftEdge As Rectangle
             Dim scale As Double
             Dim frame As Color() = Nothing
             Dim theTimer As New Timer With {.Interval = 200}
@@ -39,6 +40,9 @@ Public Class CropAndFillTests
                                                   theTimer.Stop()
                                                   openedOn = New Rectangle(CInt(selector.uiAreaXCoordinateTextbox.Text), CInt(selector.uiAreaYCoordinateTextbox.Text), CInt(selector.uiAreaWidthTextbox.Text), CInt(selector.uiAreaHeightTextbox.Text))
                                                   scale = 400 / selector.uiImagePictureBox.Width
+                                                  RaiseMouse(selector.uiImagePictureBox, "OnMouseDown", New Point(20, 10))
+                                                  RaiseMouse(selector.uiImagePictureBox, "OnMouseMove", New Point(-30, 40))
+                                                  pastLeftEdge = selector.CropRectangle
                                                   RaiseMouse(selector.uiImagePictureBox, "OnMouseDown", New Point(10, 10))
                                                   RaiseMouse(selector.uiImagePictureBox, "OnMouseMove", New Point(60, 40))
                                                   RaiseMouse(selector.uiImagePictureBox, "OnMouseUp", New Point(60, 40))
@@ -65,6 +69,10 @@ Public Class CropAndFillTests
             Assert.Equal(Color.Red.ToArgb(), frame(0).ToArgb())
             Assert.Equal(Color.Red.ToArgb(), frame(1).ToArgb())
             Assert.NotEqual(Color.Red.ToArgb(), frame(2).ToArgb())
+
+            ' A drag past the left edge keeps only the part inside the picture.
+            Assert.Equal(0, pastLeftEdge.X)
+            Assert.InRange(pastLeftEdge.Width, CInt(20 * scale) - tolerance, CInt(20 * scale) + tolerance)
 
             ' The dragged area comes back into the panel's boxes, in image pixels.
             Assert.InRange(dragged.Width, CInt(50 * scale) - tolerance, CInt(50 * scale) + tolerance)
