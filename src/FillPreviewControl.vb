@@ -36,10 +36,12 @@ Friend Class FillPreviewControl
         Dim brush As Brush = _fill.CreateBrush(rect, 0)
 
         e.Graphics.FillRectangle(brush, rect)
+        brush.Dispose()
     End Sub
 
 
     Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
+        MyBase.OnResize(e)
         Me.Invalidate()
     End Sub
 End Class

@@ -141,8 +141,7 @@ Partial Friend Class FillSelectionForm
             ' Setting Checked raises CheckedChanged, and that handler enables the matching groups
             ' and writes Style back into _fill. The designer already checks Solid and leaves the
             ' hatch, gradient and second-colour groups disabled, so a Solid fill raises no event
-            ' and keeps that layout. The radial handler does not touch group states, so they also
-            ' stay as the designer set them.
+            ' and keeps that layout.
             Select Case .Style
                 Case Fill.FillStyle.Hatched
                     uiFillStyleHatchedRadiobutton.Checked = True
@@ -386,9 +385,8 @@ Partial Friend Class FillSelectionForm
     ''' <remarks></remarks>
     Private Sub LoadHatchStyles(ByVal selectedStyle As HatchStyle)
 
-        ' The items appear in this order and the selection is matched by position. Some styles
-        ' appear more than once, for example Cross at positions 1, 20 and 24, and Horizontal at 16
-        ' and 25.
+        ' The items appear in this order and the selection is matched by position. Two styles
+        ' appear twice: Cross at positions 1 and 20, and Horizontal at 16 and 25.
         Dim hatches As New List(Of Hatch)
         ' Fill the list with our custom built HatchStyle objects
         hatches.Add(New Hatch(HatchStyle.BackwardDiagonal, SpaceTitleCase(HatchStyle.BackwardDiagonal.ToString)))
@@ -415,7 +413,7 @@ Partial Friend Class FillSelectionForm
         hatches.Add(New Hatch(HatchStyle.LightDownwardDiagonal, SpaceTitleCase(HatchStyle.LightDownwardDiagonal.ToString)))
         hatches.Add(New Hatch(HatchStyle.LightHorizontal, SpaceTitleCase(HatchStyle.LightHorizontal.ToString)))
         hatches.Add(New Hatch(HatchStyle.LightUpwardDiagonal, SpaceTitleCase(HatchStyle.LightUpwardDiagonal.ToString)))
-        hatches.Add(New Hatch(HatchStyle.Cross, SpaceTitleCase(HatchStyle.Cross.ToString)))
+        hatches.Add(New Hatch(HatchStyle.LightVertical, SpaceTitleCase(HatchStyle.LightVertical.ToString)))
         hatches.Add(New Hatch(HatchStyle.Horizontal, SpaceTitleCase(HatchStyle.Horizontal.ToString)))
         hatches.Add(New Hatch(HatchStyle.NarrowHorizontal, SpaceTitleCase(HatchStyle.NarrowHorizontal.ToString)))
         hatches.Add(New Hatch(HatchStyle.NarrowVertical, SpaceTitleCase(HatchStyle.NarrowVertical.ToString)))
@@ -464,7 +462,7 @@ Partial Friend Class FillSelectionForm
             End If
 
             ' The loop keeps overwriting currentIndex, so when a style appears more than once the
-            ' last match wins. For a stored Cross, that is position 24.
+            ' last match wins. For a stored Cross, that is position 20.
             If hatches(i).Style = selectedStyle Then
                 currentIndex = i
             End If

@@ -100,4 +100,21 @@ Public Class CropAndFillTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub StoredLightVerticalHatchIsKeptAndThePreviewPassesOnItsResize()
+        Dim stored As New Fill
+        stored.Style = Fill.FillStyle.Hatched
+        stored.HatchedStyle = Drawing2D.HatchStyle.LightVertical
+        Using theForm As New FillSelectionForm
+            theForm.SelectedFill = stored
+            theForm.Show()
+            Assert.Equal(Drawing2D.HatchStyle.LightVertical, theForm.SelectedFill.HatchedStyle)
+
+            Dim resized As Boolean = False
+            AddHandler theForm.uiFillPreviewControl.Resize, Sub() resized = True
+            theForm.uiFillPreviewControl.Width += 10
+            Assert.True(resized)
+        End Using
+    End Sub
+
 End Class
