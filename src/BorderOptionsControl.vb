@@ -150,25 +150,26 @@ Partial Friend Class BorderOptionsControl
         End If
 
         With theProfile.Border
-            If Me.uiSizeBottomTextbox.Text <> "" Then
+            If Integer.TryParse(Me.uiSizeBottomTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
                 ' MaxLength is 4, so a typed entry is at most "9999" and fits an Int32.
                 .BorderBottom = Convert.ToInt32(Me.uiSizeBottomTextbox.Text, CultureInfo.InvariantCulture)
             Else
-                ' An empty box is stored as -1, and LoadSettingsFromProfile turns any negative
-                ' value back into an empty box, so -1 means "no value" in both directions.
+                ' An empty box, or one whose text is no number, is stored as -1, and
+                ' LoadSettingsFromProfile turns any negative value back into an empty box, so -1
+                ' means "no value" in both directions.
                 .BorderBottom = -1
             End If
-            If Me.uiSizeLeftTextbox.Text <> "" Then
+            If Integer.TryParse(Me.uiSizeLeftTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
                 .BorderLeft = Convert.ToInt32(Me.uiSizeLeftTextbox.Text, CultureInfo.InvariantCulture)
             Else
                 .BorderLeft = -1
             End If
-            If Me.uiSizeRightTextbox.Text <> "" Then
+            If Integer.TryParse(Me.uiSizeRightTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
                 .BorderRight = Convert.ToInt32(Me.uiSizeRightTextbox.Text, CultureInfo.InvariantCulture)
             Else
                 .BorderRight = -1
             End If
-            If Me.uiSizeTopTextbox.Text <> "" Then
+            If Integer.TryParse(Me.uiSizeTopTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
                 .BorderTop = Convert.ToInt32(Me.uiSizeTopTextbox.Text, CultureInfo.InvariantCulture)
             Else
                 .BorderTop = -1

@@ -235,26 +235,27 @@ Friend Class CroppingOptionsControl
         If theProfile Is Nothing Then Throw New ArgumentNullException("theProfile")
 
         ' The text is parsed without consulting ControlSettingsValid, so callers check validity
-        ' first. Text with non-digit characters makes Convert.ToInt32 throw. MaxLength 5 keeps
+        ' first. Text that is no whole number is stored like an empty box. MaxLength 5 keeps
         ' typed values at 99999 or below, well inside Int32.
         With theProfile.Crop
-            If Me.uiAreaHeightTextbox.Text <> "" Then
+            If Integer.TryParse(Me.uiAreaHeightTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
                 .CropHeight = Convert.ToInt32(Me.uiAreaHeightTextbox.Text, CultureInfo.InvariantCulture)
             Else
-                ' -1 records an empty box. Any negative value reads back as empty.
+                ' -1 records an empty box, or text that is no number. Any negative value reads
+                ' back as empty.
                 .CropHeight = -1
             End If
-            If Me.uiAreaWidthTextbox.Text <> "" Then
+            If Integer.TryParse(Me.uiAreaWidthTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
                 .CropWidth = Convert.ToInt32(Me.uiAreaWidthTextbox.Text, CultureInfo.InvariantCulture)
             Else
                 .CropWidth = -1
             End If
-            If Me.uiAreaXCoordinateTextbox.Text <> "" Then
+            If Integer.TryParse(Me.uiAreaXCoordinateTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
                 .CropXCoordinate = Convert.ToInt32(Me.uiAreaXCoordinateTextbox.Text, CultureInfo.InvariantCulture)
             Else
                 .CropXCoordinate = -1
             End If
-            If Me.uiAreaYCoordinateTextbox.Text <> "" Then
+            If Integer.TryParse(Me.uiAreaYCoordinateTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
                 .CropYCoordinate = Convert.ToInt32(Me.uiAreaYCoordinateTextbox.Text, CultureInfo.InvariantCulture)
             Else
                 .CropYCoordinate = -1

@@ -52,9 +52,11 @@ Friend Class ImageOverlayOptionsControl
                     uiOverlayPositionXAndYXCoordinateTextbox.Enabled = False
                     uiOverlayPositionXAndYYCoordinateTextbox.Enabled = False
 
+                    ' The anchor keeps its say on the offset boxes: the middle column disables X
+                    ' and the middle row disables Y.
                     uiOverlayPositionFixedOffsetGroupbox.Enabled = True
-                    uiOverlayPositionFixedOffsetXOffsetTextbox.Enabled = True
-                    uiOverlayPositionFixedOffsetYOffsetTextbox.Enabled = True
+                    uiOverlayPositionFixedOffsetXOffsetTextbox.Enabled = Not (uiOverlayPositionFixedOffsetTopMiddleRadioButton.Checked OrElse uiOverlayPositionFixedOffsetMiddleMiddleRadioButton.Checked OrElse uiOverlayPositionFixedOffsetBottomMiddleRadioButton.Checked)
+                    uiOverlayPositionFixedOffsetYOffsetTextbox.Enabled = Not (uiOverlayPositionFixedOffsetMiddleLeftRadioButton.Checked OrElse uiOverlayPositionFixedOffsetMiddleMiddleRadioButton.Checked OrElse uiOverlayPositionFixedOffsetMiddleRightRadioButton.Checked)
             End Select
             ' Only the newly checked radio raises SettingsChanged, so one switch gives one event
             ' rather than two.
@@ -369,9 +371,10 @@ Friend Class ImageOverlayOptionsControl
             ' Overlay Position Method Option Buttons
             If Me.uiOverlayPositionMethodXAndYRadiobutton.Checked Then .ImageOverlayPositioning = ImageOverlayOptionsControl.ImageOverlayPositioningMethod.XAndYCoordinates
             If Me.uiOverlayPositionMethodFixedPositionWithOffsetRadiobutton.Checked Then .ImageOverlayPositioning = ImageOverlayOptionsControl.ImageOverlayPositioningMethod.PositionWithOffset
-            ' Overlay X and Y Position Textboxes
-            If Me.uiOverlayPositionXAndYXCoordinateTextbox.Text <> "" Then .ImageOverlayPositionX = Convert.ToInt32(Me.uiOverlayPositionXAndYXCoordinateTextbox.Text, System.Globalization.CultureInfo.InvariantCulture) Else .ImageOverlayPositionX = -1
-            If Me.uiOverlayPositionXAndYYCoordinateTextbox.Text <> "" Then .ImageOverlayPositionY = Convert.ToInt32(Me.uiOverlayPositionXAndYYCoordinateTextbox.Text, System.Globalization.CultureInfo.InvariantCulture) Else .ImageOverlayPositionY = -1
+            ' Overlay X and Y Position Textboxes. Text that is no whole number, such as letters pasted
+            ' into a box of the method not in use, is stored as -1 like an empty box.
+            If Integer.TryParse(Me.uiOverlayPositionXAndYXCoordinateTextbox.Text, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture, Nothing) Then .ImageOverlayPositionX = Convert.ToInt32(Me.uiOverlayPositionXAndYXCoordinateTextbox.Text, System.Globalization.CultureInfo.InvariantCulture) Else .ImageOverlayPositionX = -1
+            If Integer.TryParse(Me.uiOverlayPositionXAndYYCoordinateTextbox.Text, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture, Nothing) Then .ImageOverlayPositionY = Convert.ToInt32(Me.uiOverlayPositionXAndYYCoordinateTextbox.Text, System.Globalization.CultureInfo.InvariantCulture) Else .ImageOverlayPositionY = -1
             ' Overlay Position Method Fixed Offset Options
             If Me.uiOverlayPositionFixedOffsetBottomLeftRadioButton.Checked Then .ImageOverlayPosition = AcumenImageProcessor.ImageProcessor.Position.BottomLeft
             If Me.uiOverlayPositionFixedOffsetBottomMiddleRadioButton.Checked Then .ImageOverlayPosition = AcumenImageProcessor.ImageProcessor.Position.BottomMiddle
@@ -383,8 +386,8 @@ Friend Class ImageOverlayOptionsControl
             If Me.uiOverlayPositionFixedOffsetTopMiddleRadioButton.Checked Then .ImageOverlayPosition = AcumenImageProcessor.ImageProcessor.Position.TopMiddle
             If Me.uiOverlayPositionFixedOffsetTopRightRadioButton.Checked Then .ImageOverlayPosition = AcumenImageProcessor.ImageProcessor.Position.TopRight
             ' Overlay Position Offset Textboxes
-            If Me.uiOverlayPositionFixedOffsetXOffsetTextbox.Text <> "" Then .ImageOverlayPositionOffsetX = Convert.ToInt32(Me.uiOverlayPositionFixedOffsetXOffsetTextbox.Text, System.Globalization.CultureInfo.InvariantCulture) Else .ImageOverlayPositionOffsetX = -1
-            If Me.uiOverlayPositionFixedOffsetYOffsetTextbox.Text <> "" Then .ImageOverlayPositionOffsetY = Convert.ToInt32(Me.uiOverlayPositionFixedOffsetYOffsetTextbox.Text, System.Globalization.CultureInfo.InvariantCulture) Else .ImageOverlayPositionOffsetY = -1
+            If Integer.TryParse(Me.uiOverlayPositionFixedOffsetXOffsetTextbox.Text, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture, Nothing) Then .ImageOverlayPositionOffsetX = Convert.ToInt32(Me.uiOverlayPositionFixedOffsetXOffsetTextbox.Text, System.Globalization.CultureInfo.InvariantCulture) Else .ImageOverlayPositionOffsetX = -1
+            If Integer.TryParse(Me.uiOverlayPositionFixedOffsetYOffsetTextbox.Text, System.Globalization.NumberStyles.Integer, System.Globalization.CultureInfo.InvariantCulture, Nothing) Then .ImageOverlayPositionOffsetY = Convert.ToInt32(Me.uiOverlayPositionFixedOffsetYOffsetTextbox.Text, System.Globalization.CultureInfo.InvariantCulture) Else .ImageOverlayPositionOffsetY = -1
             ' Overlay Image File
             .ImageOverlayFileName = Me.uiSelectOverlayImageFileTextbox.Text
         End With

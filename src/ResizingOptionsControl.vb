@@ -341,11 +341,11 @@ Friend Class ResizingOptionsControl
     '-1 is null - know that is poor, but it came down to either allowing floating point number for a decimal data type
     'or using a value that is not possible to the property
     'save the settings from the various Resizing settings
-    If Not uiSizeDimensionTextbox.Text = "" Then
+    If Integer.TryParse(uiSizeDimensionTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
 
       ' Typed text holds digits only, and MaxLength 5 caps it at 99999 (percentage is capped at
-      ' 9999 by MaxLength 4), well inside Int32. An empty box is stored as -1 instead of being
-      ' parsed.
+      ' 9999 by MaxLength 4), well inside Int32. An empty box, or pasted text that is no number,
+      ' is stored as -1 instead of being parsed.
       Resizing.ResizeDimension = Convert.ToInt32(uiSizeDimensionTextbox.Text, CultureInfo.InvariantCulture)
     Else
       ' -1 stands for "no value", matching the >= 0 test in LoadSettingsFromProfile; a stored 0
@@ -355,19 +355,19 @@ Friend Class ResizingOptionsControl
 
     ' Each box is saved whether or not it is enabled, so values for sizes the chosen method does
     ' not use are kept in the profile.
-    If Not uiSizeHeightTextbox.Text = "" Then
+    If Integer.TryParse(uiSizeHeightTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
       Resizing.ResizeHeight = Convert.ToInt32(uiSizeHeightTextbox.Text, CultureInfo.InvariantCulture)
     Else
       Resizing.ResizeHeight = -1
     End If
 
-    If Not uiSizePercentageTextbox.Text = "" Then
+    If Integer.TryParse(uiSizePercentageTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
       Resizing.ResizePercentage = Convert.ToInt32(uiSizePercentageTextbox.Text, CultureInfo.InvariantCulture)
     Else
       Resizing.ResizePercentage = -1
     End If
 
-    If Not uiSizeWidthTextbox.Text = "" Then
+    If Integer.TryParse(uiSizeWidthTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
       Resizing.ResizeWidth = Convert.ToInt32(uiSizeWidthTextbox.Text, CultureInfo.InvariantCulture)
     Else
       Resizing.ResizeWidth = -1

@@ -359,10 +359,10 @@ Friend Class SaveOptionsControl
                 .SaveResolutionMethod = ResolutionMethod.ManuallySet
             End If
 
-            ' Only save the DPI if it's not an empty string.
-            If uiResolutionDpiTextbox.Text <> "" Then
-                ' Convert.ToInt32 throws FormatException or OverflowException on text that is not
-                ' a whole Int32. MaxLength 4 limits typed or pasted input to 9999.
+            ' Only save the DPI if the box holds a whole number; otherwise -1 is stored.
+            If Integer.TryParse(uiResolutionDpiTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
+                ' TryParse has checked that the text is a whole Int32. MaxLength 4 limits typed
+                ' or pasted input to 9999.
                 .SaveResolution = Convert.ToInt32(uiResolutionDpiTextbox.Text, CultureInfo.InvariantCulture)
             Else
                 .SaveResolution = -1

@@ -112,9 +112,11 @@ Partial Friend Class TextOptionsControl
                     Me.uiTextPositionXAndYGroupbox.Enabled = False
                     Me.uiTextPositionXAndYXCoordinateTextbox.Enabled = False
                     Me.uiTextPositionXAndYYCoordinateTextbox.Enabled = False
+                    ' The anchor keeps its say on the offset boxes: the middle column disables X
+                    ' and the middle row disables Y.
                     Me.uiTextPositionFixedOffsetGroupbox.Enabled = True
-                    Me.uiTextPositionFixedOffsetXOffsetTextbox.Enabled = True
-                    Me.uiTextPositionFixedOffsetYOffsetTextbox.Enabled = True
+                    Me.uiTextPositionFixedOffsetXOffsetTextbox.Enabled = Not (Me.uiTextPositionFixedOffsetTopMiddleRadioButton.Checked OrElse Me.uiTextPositionFixedOffsetMiddleMiddleRadioButton.Checked OrElse Me.uiTextPositionFixedOffsetBottomMiddleRadioButton.Checked)
+                    Me.uiTextPositionFixedOffsetYOffsetTextbox.Enabled = Not (Me.uiTextPositionFixedOffsetMiddleLeftRadioButton.Checked OrElse Me.uiTextPositionFixedOffsetMiddleMiddleRadioButton.Checked OrElse Me.uiTextPositionFixedOffsetMiddleRightRadioButton.Checked)
             End Select
             RaiseEvent SettingsChanged(Me, New EventArgs)
         End If
@@ -451,16 +453,16 @@ Partial Friend Class TextOptionsControl
         If Me.uiTextPositionMethodFixedPostionWithOffsetRadiobutton.Checked = True Then
             textProfile.TextPositioning = TextPositioningMethod.PositionWithOffset
         End If
-        ' An empty box is stored as -1, and LoadSettingsFromProfile turns any negative value back
-        ' into an empty box.
-        If Me.uiTextPositionXAndYXCoordinateTextbox.Text <> "" Then
-            ' Convert.ToInt32 throws FormatException if the text is not a plain integer. MaxLength
-            ' 5 keeps typed input at or below 99999, which fits in Int32.
+        ' An empty box, or one whose text is no whole number, is stored as -1, and
+        ' LoadSettingsFromProfile turns any negative value back into an empty box.
+        If Integer.TryParse(Me.uiTextPositionXAndYXCoordinateTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
+            ' Only text that parses as an integer gets here. MaxLength 5 keeps typed input at or
+            ' below 99999, which fits in Int32.
             textProfile.TextPositionX = Convert.ToInt32(Me.uiTextPositionXAndYXCoordinateTextbox.Text, CultureInfo.InvariantCulture)
         Else
             textProfile.TextPositionX = -1
         End If
-        If Me.uiTextPositionXAndYYCoordinateTextbox.Text <> "" Then
+        If Integer.TryParse(Me.uiTextPositionXAndYYCoordinateTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
             textProfile.TextPositionY = Convert.ToInt32(Me.uiTextPositionXAndYYCoordinateTextbox.Text, CultureInfo.InvariantCulture)
         Else
             textProfile.TextPositionY = -1
@@ -494,12 +496,12 @@ Partial Friend Class TextOptionsControl
         If Me.uiTextPositionFixedOffsetTopRightRadioButton.Checked = True Then
             textProfile.TextPosition = Position.TopRight
         End If
-        If Me.uiTextPositionFixedOffsetXOffsetTextbox.Text <> "" Then
+        If Integer.TryParse(Me.uiTextPositionFixedOffsetXOffsetTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
             textProfile.TextPositionOffsetX = Convert.ToInt32(Me.uiTextPositionFixedOffsetXOffsetTextbox.Text, CultureInfo.InvariantCulture)
         Else
             textProfile.TextPositionOffsetX = -1
         End If
-        If Me.uiTextPositionFixedOffsetYOffsetTextbox.Text <> "" Then
+        If Integer.TryParse(Me.uiTextPositionFixedOffsetYOffsetTextbox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
             textProfile.TextPositionOffsetY = Convert.ToInt32(Me.uiTextPositionFixedOffsetYOffsetTextbox.Text, CultureInfo.InvariantCulture)
         Else
             textProfile.TextPositionOffsetY = -1
@@ -514,9 +516,10 @@ Partial Friend Class TextOptionsControl
         If Me.uiTextOrientationRotateRadiobutton.Checked = True Then
             textProfile.TextOrientation = Orientation.FreeAngle
         End If
-        ' A blank angle is saved as 0, not as the -1 marker used for the position boxes.
+        ' A blank angle, or one that is no whole number, is saved as 0, not as the -1 marker used
+        ' for the position boxes.
         ' LoadSettingsFromProfile writes the angle into the box without a negative check.
-        If Me.uiTextOrientationRotateAngleTextBox.Text <> "" Then
+        If Integer.TryParse(Me.uiTextOrientationRotateAngleTextBox.Text, NumberStyles.Integer, CultureInfo.InvariantCulture, Nothing) Then
             ' MaxLength 4 and digit-only input limit a typed angle to 0 through 9999. No range
             ' check is made here.
             textProfile.TextOrientationFreeAngle = Convert.ToInt32(Me.uiTextOrientationRotateAngleTextBox.Text, CultureInfo.InvariantCulture)

@@ -3,8 +3,8 @@ Imports System.Reflection
 Imports DalvoRix.AcumenImageProcessor
 
 ''' <summary>
-''' The image list, the processing step list, the full-size viewer's zoom and the font dialog, as a
-''' user works them through their grid and editors.
+''' The image list, the processing step list, the option panels' boxes and buttons, the full-size
+''' viewer's zoom and the font dialog, as a user works them through their grid and editors.
 ''' </summary>
 Public Class UiControlsTests
 
@@ -112,6 +112,46 @@ Public Class UiControlsTests
             Assert.Equal(ProcessingOption.OptionType.RotateFlip, theControl.ProcessingOptions(1).ProcessingOptionType)
             Assert.Equal(1, theControl.uiProcessingOptionsGrid.Selected.Rows(0).Index)
             Assert.Equal(theControl.ProcessingOptions(1).ProcessingOptionDisplayName, view(view.Columns("ProcessingOptionDisplayName").Index, 1).Value)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TextThatIsNoNumberInAnOptionBoxIsSavedAsNoValue()
+        Using theForm As MainForm = ShowMainForm()
+            For Each theStep As ProcessingOption.OptionType In New ProcessingOption.OptionType() {ProcessingOption.OptionType.Text, ProcessingOption.OptionType.OverlayImage}
+                theForm.uiProcessingOptionsControl.ProcessingOptions.GetByProcessingOptionType(theStep).ProcessingOptionTicked = True
+            Next
+            ' Pasted into a box, which the positioning method or the anchor chosen next leaves unused.
+            With theForm.uiTextOptionsControl
+                .uiTextPositionMethodFixedPostionWithOffsetRadiobutton.Checked = True
+                .uiTextPositionFixedOffsetXOffsetTextbox.Text = "x1"
+                .uiTextPositionMethodXAndYRadiobutton.Checked = True
+                Assert.True(.ControlSettingsValid())
+            End With
+            With theForm.uiImageOverlayOptionsControl
+                .uiOverlayPositionMethodFixedPositionWithOffsetRadiobutton.Checked = True
+                .uiOverlayPositionFixedOffsetYOffsetTextbox.Text = "x1"
+                .uiOverlayPositionFixedOffsetMiddleLeftRadioButton.Checked = True
+                .uiOverlayPositionMethodXAndYRadiobutton.Checked = True
+                .uiOverlayPositionXAndYXCoordinateTextbox.Text = "x1"
+                .uiOverlayPositionMethodFixedPositionWithOffsetRadiobutton.Checked = True
+            End With
+            ' Pasted into boxes in use: the preview's profile reads them at once.
+            theForm.uiResizingOptionsControl.uiResizingMethodHeightWidthRadiobutton.Checked = True
+            For Each box As TextBox In New TextBox() {theForm.uiBorderOptionsControl.uiSizeTopTextbox, theForm.uiCroppingOptionsControl.uiAreaXCoordinateTextbox,
+                                                      theForm.uiSaveOptionsControl.uiResolutionDpiTextbox, theForm.uiResizingOptionsControl.uiSizeWidthTextbox}
+                box.Text = "x1"
+            Next
+            WaitForPreviews(theForm)
+
+            Dim saved As New ProfileSettings.Profile
+            For Each panel As IImageSettingControl In New IImageSettingControl() {theForm.uiTextOptionsControl, theForm.uiImageOverlayOptionsControl, theForm.uiBorderOptionsControl,
+                                                                                theForm.uiCroppingOptionsControl, theForm.uiSaveOptionsControl, theForm.uiResizingOptionsControl}
+                panel.SaveSettingsToProfile(saved)
+            Next
+            Assert.Equal(New Integer() {-1, -1, -1, -1, -1, -1, -1},
+                         New Integer() {saved.Text.TextPositionOffsetX, saved.ImageOverlay.ImageOverlayPositionX, saved.ImageOverlay.ImageOverlayPositionOffsetY,
+                                        saved.Border.BorderTop, saved.Crop.CropXCoordinate, saved.Save.SaveResolution, saved.Resizing.ResizeWidth})
         End Using
     End Sub
 
