@@ -20,6 +20,9 @@ Friend Class ProcessingOptionsControl
     ''' Raised by the up, down and reset buttons, not by loading a profile.
     ''' </summary>
     Public Event ProcessingOptionOrderChanged As EventHandler(Of System.EventArgs)
+    ''' <summary>
+    ''' Raised just before each of the two events above, for hosts that listen to the interface.
+    ''' </summary>
     Public Event SettingsChanged As EventHandler(Of System.EventArgs) Implements IImageSettingControl.SettingsChanged
 #End Region
 
@@ -179,6 +182,7 @@ Friend Class ProcessingOptionsControl
             ' Selecting the moved row again lets repeated clicks keep moving the same step.
             uiProcessingOptionsGrid.Selected.Rows.Add(newActiveRow)
             'Raise changed event.
+            RaiseEvent SettingsChanged(Me, New EventArgs)
             RaiseEvent ProcessingOptionOrderChanged(Me, New EventArgs)
         End If
     End Sub
@@ -216,6 +220,7 @@ Friend Class ProcessingOptionsControl
             uiProcessingOptionsGrid.Selected.Rows.Clear()
             uiProcessingOptionsGrid.Selected.Rows.Add(newActiveRow)
             'Raise changed event.
+            RaiseEvent SettingsChanged(Me, New EventArgs)
             RaiseEvent ProcessingOptionOrderChanged(Me, New EventArgs)
         End If
     End Sub
@@ -256,6 +261,7 @@ Friend Class ProcessingOptionsControl
         'Set new active row.
         uiProcessingOptionsGrid.ActiveRow = uiProcessingOptionsGrid.Rows(0)
         'Raise changed event.
+        RaiseEvent SettingsChanged(Me, New EventArgs)
         RaiseEvent ProcessingOptionOrderChanged(Me, New EventArgs)
     End Sub
 
@@ -278,6 +284,7 @@ Friend Class ProcessingOptionsControl
         Dim eventArg As New ProcessingOptionControlTickedChangedEventArgs
         eventArg.TheOption = option1.ProcessingOptionType
         eventArg.IsTicked = option1.ProcessingOptionTicked
+        RaiseEvent SettingsChanged(Me, New EventArgs)
         RaiseEvent ProcessingOptionTickedChanged(Me, eventArg)
     End Sub
 #End Region

@@ -99,17 +99,21 @@ Public Class UiControlsTests
             theControl.InitializeControl()
             Dim ticked As ProcessingOptionControlTickedChangedEventArgs = Nothing
             AddHandler theControl.ProcessingOptionTickedChanged, Sub(sender As Object, e As ProcessingOptionControlTickedChangedEventArgs) ticked = e
+            Dim changes As Integer = 0
+            AddHandler theControl.SettingsChanged, Sub() changes += 1
             Dim view As DataGridView = DirectCast(theControl.uiProcessingOptionsGrid.Controls(0), DataGridView)
 
             Click(view, CellCentre(view, "ProcessingOptionTicked", 0), MouseButtons.Left)
             Assert.Equal(ProcessingOption.OptionType.Crop, ticked.TheOption)
             Assert.True(ticked.IsTicked)
             Assert.Equal(True, view(view.Columns("ProcessingOptionTicked").Index, 0).Value)
+            Assert.Equal(1, changes)
 
             Click(view, CellCentre(view, "ProcessingOptionDisplayName", 2), MouseButtons.Left)
             theControl.uiMoveProcessingOptionUpButton.PerformClick()
 
             Assert.Equal(ProcessingOption.OptionType.RotateFlip, theControl.ProcessingOptions(1).ProcessingOptionType)
+            Assert.Equal(2, changes)
             Assert.Equal(1, theControl.uiProcessingOptionsGrid.Selected.Rows(0).Index)
             Assert.Equal(theControl.ProcessingOptions(1).ProcessingOptionDisplayName, view(view.Columns("ProcessingOptionDisplayName").Index, 1).Value)
         End Using
