@@ -19,14 +19,21 @@ Friend Class RotateAndFlipOptionsControl
     End Sub
 
     ''' <summary>
-    ''' Only the two None buttons are wired here. Radio buttons in one group box uncheck each other,
-    ''' so a None button changes state whenever its group moves to or from None. Setting Checked in
-    ''' code also runs this handler, so loading a profile can raise SettingsChanged.
+    ''' Every rotation and flip button is wired here. A switch runs this handler for the button
+    ''' losing its check and for the one gaining it, and only the checked one raises
+    ''' SettingsChanged. Setting Checked in code also runs this handler, so loading a profile can
+    ''' raise SettingsChanged.
     ''' </summary>
     Private Sub RotateAndFlipRadiobutton_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uiRotationNoneRadiobutton.CheckedChanged, _
-                                                                                                                    uiFlipNoneRadiobutton.CheckedChanged
+                                                                                                                    uiRotationNinetyRadiobutton.CheckedChanged, _
+                                                                                                                    uiRotationOneEightyRadiobutton.CheckedChanged, _
+                                                                                                                    uiRotationTwoSeventyRadiobutton.CheckedChanged, _
+                                                                                                                    uiFlipNoneRadiobutton.CheckedChanged, _
+                                                                                                                    uiFlipHorizontalRadiobutton.CheckedChanged, _
+                                                                                                                    uiFlipVerticalRadiobutton.CheckedChanged, _
+                                                                                                                    uiFlipHorizontalVerticalRadiobutton.CheckedChanged
 
-        RaiseEvent SettingsChanged(Me, New EventArgs)
+        If DirectCast(sender, RadioButton).Checked = True Then RaiseEvent SettingsChanged(Me, New EventArgs)
 
     End Sub
 

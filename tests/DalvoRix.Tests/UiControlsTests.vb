@@ -120,6 +120,22 @@ Public Class UiControlsTests
     End Sub
 
     <Fact>
+    Public Sub SwitchingStraightToAnotherRotationOrFlipReportsAChange()
+        Using host As New Form, theControl As New RotateAndFlipOptionsControl
+            host.Controls.Add(theControl)
+            host.Show()
+            theControl.uiRotationNinetyRadiobutton.Checked = True
+            theControl.uiFlipHorizontalRadiobutton.Checked = True
+            Dim changes As Integer = 0
+            AddHandler theControl.SettingsChanged, Sub() changes += 1
+
+            theControl.uiRotationOneEightyRadiobutton.Checked = True
+            theControl.uiFlipVerticalRadiobutton.Checked = True
+            Assert.Equal(2, changes)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TextThatIsNoNumberInAnOptionBoxIsSavedAsNoValue()
         Using theForm As MainForm = ShowMainForm()
             For Each theStep As ProcessingOption.OptionType In New ProcessingOption.OptionType() {ProcessingOption.OptionType.Text, ProcessingOption.OptionType.OverlayImage}
