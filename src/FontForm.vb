@@ -165,8 +165,9 @@ Friend Class FontForm
     ''' </summary>
     Private Sub uiFontNameEditor_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
         Handles uiFontNameEditor.SelectionChanged
-        ' Make sure that code is not triggered during form loading.
-        If _isLoading = False Then
+        ' Make sure that code is not triggered during form loading, nor while a typed name that
+        ' matches no typeface leaves nothing selected.
+        If _isLoading = False AndAlso uiFontNameEditor.SelectedItem IsNot Nothing Then
             ' A new typeface prefers Regular. If Regular is unavailable, the first available style
             ' is selected.
             LoadFontStyleCombo(CStr(uiFontNameEditor.SelectedItem.DataValue), SelectableFontStyle.Regular)
@@ -202,32 +203,38 @@ Friend Class FontForm
         testCreateFont = Nothing
         Try
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Regular)
+            testCreateFont.Dispose()
         Catch ex As ArgumentException
             alCreated = False
         End Try
         Try
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Bold)
+            testCreateFont.Dispose()
         Catch ex As ArgumentException
             regCreated = False
         End Try
         Try
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Italic)
+            testCreateFont.Dispose()
         Catch ex As ArgumentException
             itCreated = False
         End Try
         Try
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Bold Or Drawing.FontStyle.Italic)
+            testCreateFont.Dispose()
         Catch ex As ArgumentException
             biCreated = False
         End Try
         Try
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Underline)
+            testCreateFont.Dispose()
             uiFontEffectsUnderlineCheckbox.Enabled = True 'Duh, enable underline checkbox
         Catch ex As ArgumentException
             uiFontEffectsUnderlineCheckbox.Enabled = False 'Duh, disable underline checkbox
         End Try
         Try
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Strikeout)
+            testCreateFont.Dispose()
             uiFontEffectsStrikeoutCheckbox.Enabled = True ' Duh, enable strikeout checkbox
         Catch ex As ArgumentException
             uiFontEffectsStrikeoutCheckbox.Enabled = False 'Duh, disable strikeout checkbox

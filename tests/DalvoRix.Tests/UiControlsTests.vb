@@ -201,6 +201,9 @@ Public Class UiControlsTests
             theForm.Show()
             Assert.Equal(0, theForm.uiFontNameEditor.SelectedIndex)
 
+            ' A typed name that matches no typeface leaves nothing selected.
+            theForm.uiFontNameEditor.SelectedIndex = -1
+
             Dim picked As Infragistics.Win.ValueListItem = Nothing
             For Each item As Infragistics.Win.ValueListItem In theForm.uiFontNameEditor.Items
                 picked = item
