@@ -63,7 +63,9 @@ Partial Class FontFillPreviewControl
         e.Graphics.TextRenderingHint = TextRenderingHint.AntiAlias
 
         Dim rect As New Rectangle(0, 0, Width, Height)
-        e.Graphics.FillRectangle(New SolidBrush(BackColor), rect)
+        Using backBrush As New SolidBrush(BackColor)
+            e.Graphics.FillRectangle(backBrush, rect)
+        End Using
 
         ' In Visual Basic, Nothing also equals "", so unset text leaves only the background.
         If _text = "" Then
@@ -77,10 +79,13 @@ Partial Class FontFillPreviewControl
         Dim brush As Brush = _fill.CreateBrush(New Rectangle(0, 0, Convert.ToInt32(size.Width), Convert.ToInt32(size.Height)), 0)
 
         e.Graphics.DrawString(_text, font, brush, 0, 0)
+        brush.Dispose()
+        font.Dispose()
 
     End Sub
 
     Protected Overrides Sub OnResize(ByVal e As EventArgs)
+        MyBase.OnResize(e)
         Invalidate()
     End Sub
 
