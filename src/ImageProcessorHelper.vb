@@ -139,9 +139,9 @@ Class ImageProcessorHelper
               ' "D:\Photos\Trip" has root "D:\" of length 3, leaving "Photos\Trip".
               SavePath = SavePath.Remove(0, index)
 
-              ' Joined without a separator, so the output folder needs its own trailing backslash
-              ' to keep the two parts apart.
-              SaveFolder = .SaveOutputFolder + SavePath
+              ' A backslash keeps the output folder and the source sub-path apart when the output
+              ' folder has no trailing separator.
+              SaveFolder = .SaveOutputFolder + If(.SaveOutputFolder.EndsWith("\") = False, "\", "") + SavePath
             End If
           Case SaveOptionsControl.OuputFolderMethod.SubFolder
 

@@ -289,6 +289,16 @@ Public Class ImageProcessingTests
     End Sub
 
     <Fact>
+    Public Sub RecreatedFolderStructureGoesInsideTheOutputFolder()
+        Dim profile As Profile = NewProfile(PngEntry)
+        profile.Save.SaveRecreateFolderStructure = True
+        Using helper As New ImageProcessorHelper
+            helper.ProcessImage(New ImageFile(MakeImage("a.png")), profile, True)
+        End Using
+        Assert.True(IO.File.Exists(IO.Path.Combine(profile.Save.SaveOutputFolder, _folder.Substring(IO.Path.GetPathRoot(_folder).Length), "a.png")))
+    End Sub
+
+    <Fact>
     Public Sub SavesAFreeImageOnlyType()
         Dim bytes() As Byte = IO.File.ReadAllBytes(Process(NewProfile("Portable Pixelmap (Binary) (*.ppm)"), MakeImage("a.png"))(0))
         Dim header As String = "P6" & vbLf & "40 20" & vbLf & "255" & vbLf
