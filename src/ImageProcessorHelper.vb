@@ -77,7 +77,7 @@ Class ImageProcessorHelper
         ' cnt counts every extension of every saveable format in list order, matching the flat
         ' index chosen in the save options. Example: if the first saveable format has two
         ' extensions, index 2 selects the first extension of the next saveable format. If no index
-        ' matches, settingsFile stays Nothing and the name gets no extension.
+        ' matches, settingsFile stays Nothing, the name gets no extension and saving throws.
         Dim cnt As Integer = 0
 
         'Search through image file formats 
@@ -310,6 +310,7 @@ Class ImageProcessorHelper
           End If
 
           'Get the type of file to save
+          If settingsFile Is Nothing Then Throw New ImageProcessorException("ProcessImage Method: No saveable file type is selected")
 
           'Switch type
           Select Case settingsFile.Format

@@ -299,6 +299,15 @@ Public Class ImageProcessingTests
     End Sub
 
     <Fact>
+    Public Sub NoSelectedFileTypeIsAProcessingError()
+        Dim profile As Profile = NewProfile(PngEntry)
+        profile.Save.SaveProcessedImageFileTypeSelectedIndex = -1
+        Using helper As New ImageProcessorHelper
+            Assert.Throws(Of ImageProcessorException)(Sub() helper.ProcessImage(New ImageFile(MakeImage("a.png")), profile, True))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SavesAFreeImageOnlyType()
         Dim bytes() As Byte = IO.File.ReadAllBytes(Process(NewProfile("Portable Pixelmap (Binary) (*.ppm)"), MakeImage("a.png"))(0))
         Dim header As String = "P6" & vbLf & "40 20" & vbLf & "255" & vbLf
