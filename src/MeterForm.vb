@@ -104,7 +104,8 @@ Friend Class MeterForm
 
         Me.Visible = False
 
-        ' Cancellation is checked first because reading e.Result after a cancelled run throws.
+        ' Cancellation is checked first because reading e.Result after a cancelled run throws. A
+        ' run that ended with an error has no result either and gets the partial-success message.
         If e.Cancelled Then
 
 
@@ -112,7 +113,7 @@ Friend Class MeterForm
                 My.Resources.Resource.MeterForm_UserCancelledImageProcessing_Title, MessageBoxButtons.OK, _
                 MessageBoxIcon.Warning)
 
-        ElseIf Convert.ToBoolean(e.Result, System.Globalization.CultureInfo.InvariantCulture) Then
+        ElseIf e.Error Is Nothing AndAlso Convert.ToBoolean(e.Result, System.Globalization.CultureInfo.InvariantCulture) Then
 
             MessageBox.Show(Me, My.Resources.Resource.MeterForm_ImageProcessingSuccess_Message, _
                 My.Resources.Resource.MeterForm_ImageProcessingSuccess_Title, MessageBoxButtons.OK, _
