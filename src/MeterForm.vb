@@ -80,10 +80,10 @@ Friend Class MeterForm
 
             Catch imageProcessorException As ImageProcessorException
                 e.Result = False
-                MessageBox.Show(Me, My.Resources.Resource.MeterForm_FailedToProcessImage_Message & _
+                Invoke(New MethodInvoker(Sub() MessageBox.Show(Me, My.Resources.Resource.MeterForm_FailedToProcessImage_Message & _
                                  vbNewLine & vbNewLine & imageFile.FullPath, _
                                  My.Resources.Resource.MeterForm_FailedToProcessImage_Title, MessageBoxButtons.OK, _
-                                 MessageBoxIcon.Error)
+                                 MessageBoxIcon.Error)))
 
             End Try
 

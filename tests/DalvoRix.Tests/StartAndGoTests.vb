@@ -115,7 +115,6 @@ Public Class StartAndGoTests
                                       End Sub
             theTimer.Start()
             theForm.uiGoControl.uiGoButton.PerformClick()
-            theTimer.Dispose()
             WaitForPreviews(theForm)
 
             Assert.Equal(New String() {DalvoRix.My.Resources.Resource.MeterForm_ImageProcessingSuccess_Title}, summaries.ToArray())
@@ -124,6 +123,21 @@ Public Class StartAndGoTests
                     Assert.Equal(New Size(20, 10), result.Size)
                 End Using
             Next
+
+            ' A file that can't be read is reported when it fails, and the batch goes on to its summary.
+            ' Cross-thread use of a control throws here, as under a debugger.
+            File.WriteAllText(Path.Combine(folder, "two.png"), "not an image")
+            theForm.uiSaveOptionsControl.uiProcessedImageOutputFolderTextbox.Text = Path.Combine(folder, "again")
+            summaries.Clear()
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                theForm.uiGoControl.uiGoButton.PerformClick()
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
+            theTimer.Dispose()
+            WaitForPreviews(theForm)
+            Assert.Equal(New String() {DalvoRix.My.Resources.Resource.MeterForm_FailedToProcessImage_Title, DalvoRix.My.Resources.Resource.MeterForm_ImageProcessingPartialSuccess_Title}, summaries.ToArray())
         End Using
     End Sub
 
