@@ -174,7 +174,7 @@ Friend Class ViewImageControl
                             ' Try and process the image preview at the current settings
                             Try
                                 _processorHelper.ProcessImage(_theImageFile, _theProfile, False, Nothing)
-                                Me.uiImagePictureBox.Image = _processorHelper.ProcessedImage
+                                Me.Invoke(New ShowImagePanel(Sub() Me.uiImagePictureBox.Image = _processorHelper.ProcessedImage))
                                 DisplayImagePanel()
                             Catch ex As ImageProcessorException
                                 UpdateErrorPanelMessageErrorProcessing()
@@ -194,7 +194,7 @@ Friend Class ViewImageControl
                         Try
                             ' Load image file
                             _processor.Load(Me.TheImageFile)
-                            Me.uiImagePictureBox.Image = _processor.ProcessImage
+                            Me.Invoke(New ShowImagePanel(Sub() Me.uiImagePictureBox.Image = _processor.ProcessImage))
                             DisplayImagePanel()
                         Catch ex As ImageProcessorException
                             UpdateErrorPanelMessageErrorProcessing()

@@ -65,16 +65,22 @@ Public Class StartAndGoTests
             Dim before As ViewImageControl = theForm.uiUnProcessedViewImageControl
             Dim after As ViewImageControl = theForm.uiProcessedViewImageControl
             Dim previous As Image = Nothing
-            ' The second selection reuses the panels that the first one showed.
-            For Each row As Integer In New Integer() {0, 1}
-                grid.Selected.Rows.Clear()
-                grid.Selected.Rows.Add(grid.Rows(row))
-                Dim expected As Integer = If(row = 0, 30, 60)
-                Assert.True(WaitFor(Function() before.uiImagePanel.Visible AndAlso before.uiImagePictureBox.Image IsNot Nothing AndAlso before.uiImagePictureBox.Image.Width = expected))
-                Assert.True(WaitFor(Function() after.uiImagePanel.Visible AndAlso after.uiImagePictureBox.Image IsNot Nothing AndAlso after.uiImagePictureBox.Image IsNot previous))
-                previous = after.uiImagePictureBox.Image
-            Next
-            WaitForPreviews(theForm)
+            ' The second selection reuses the panels that the first one showed. Cross-thread use of
+            ' a control throws here, as under a debugger.
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                For Each row As Integer In New Integer() {0, 1}
+                    grid.Selected.Rows.Clear()
+                    grid.Selected.Rows.Add(grid.Rows(row))
+                    Dim expected As Integer = If(row = 0, 30, 60)
+                    Assert.True(WaitFor(Function() before.uiImagePanel.Visible AndAlso before.uiImagePictureBox.Image IsNot Nothing AndAlso before.uiImagePictureBox.Image.Width = expected))
+                    Assert.True(WaitFor(Function() after.uiImagePanel.Visible AndAlso after.uiImagePictureBox.Image IsNot Nothing AndAlso after.uiImagePictureBox.Image IsNot previous))
+                    previous = after.uiImagePictureBox.Image
+                Next
+                WaitForPreviews(theForm)
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
         End Using
     End Sub
 
