@@ -446,6 +446,7 @@ Partial Friend Class MainForm
 
         Dim success As Boolean
         success = Profile.SaveProfile(fileName, True, theProfile)
+        Return success
 
     End Function
 #End Region ' Docking Persisting
