@@ -365,6 +365,7 @@ Partial Class MainForm
                 processorHelper.ProcessImage(e.TheImageFile, processingProfile, False, Nothing)
             Catch ex As ImageProcessorException
                 MessageBox.Show(Me, My.Resources.Resource.MainForm_ImageCouldNotBeProcessed_Message, My.Resources.Resource.MainForm_ImageCouldNotBeProcessed_Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                processorHelper.Dispose()
                 Exit Sub
             End Try
             viewer = New ImageViewerForm
@@ -388,6 +389,7 @@ Partial Class MainForm
             processor.Load(e.TheImageFile)
         Catch ex As ImageProcessorException
             MessageBox.Show(Me, My.Resources.Resource.MainForm_ImageCouldNotBeLoaded_Message, My.Resources.Resource.MainForm_ImageCouldNotBeLoaded_Title, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            processor.Dispose()
             Exit Sub
         End Try
         viewer = New ImageViewerForm
