@@ -51,6 +51,7 @@ Partial Friend Class MainForm
                 ' Cancelling leaves the method before anything is loaded, so the menu checks and
                 ' form text below are not touched.
                 If .ShowDialog(Me) = Windows.Forms.DialogResult.Cancel Then
+                    .Dispose()
                     Exit Sub
                 End If
                 Helper.LastFolderForOpenedSavedWindowLayout = Path.GetDirectoryName(.FileName)
@@ -60,8 +61,11 @@ Partial Friend Class MainForm
 
             Dim theCultureInfo As CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
             System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
-            Me.uiDockManager.LoadFromBinary(fileToOpen)
-            System.Threading.Thread.CurrentThread.CurrentCulture = theCultureInfo
+            Try
+                Me.uiDockManager.LoadFromBinary(fileToOpen)
+            Finally
+                System.Threading.Thread.CurrentThread.CurrentCulture = theCultureInfo
+            End Try
         End If
 
         ' Loading a layout can open or close panes, so each View menu check is re-read from its
@@ -106,6 +110,7 @@ Partial Friend Class MainForm
             ' the same place.
             .InitialDirectory = Helper.LastFolderForOpenedSavedWindowLayout
             If .ShowDialog(Me) = Windows.Forms.DialogResult.Cancel Then
+                .Dispose()
                 Exit Sub
             End If
             Helper.LastFolderForOpenedSavedWindowLayout = Path.GetDirectoryName(.FileName)
@@ -435,8 +440,8 @@ Partial Friend Class MainForm
                 theStream.Flush()
                 theStream.Close()
             End If
+            System.Threading.Thread.CurrentThread.CurrentCulture = theCultureInfo
         End Try
-        System.Threading.Thread.CurrentThread.CurrentCulture = theCultureInfo
         Return retVal
     End Function
 
