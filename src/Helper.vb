@@ -224,6 +224,8 @@ Friend NotInheritable Class Helper
             Return False
         Catch ex4 As NotSupportedException
             Return False
+        Catch ex5 As OverflowException
+            Return False
         End Try
     End Function
 

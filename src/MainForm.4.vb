@@ -106,6 +106,7 @@ Partial Class MainForm
         uiTextOptionsControl.ResourceControl()
         uiSaveOptionsControl.ResourceControl()
         uiGoControl.ResourceControl()
+        uiImageOverlayOptionsControl.ResourceControl()
     End Sub
 
 
