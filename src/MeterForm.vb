@@ -80,7 +80,7 @@ Friend Class MeterForm
 
             Catch imageProcessorException As ImageProcessorException
                 e.Result = False
-                Invoke(New MethodInvoker(Sub() MessageBox.Show(Me, My.Resources.Resource.MeterForm_FailedToProcessImage_Message & _
+                uiProgressbar.Invoke(New MethodInvoker(Sub() MessageBox.Show(Me, My.Resources.Resource.MeterForm_FailedToProcessImage_Message & _
                                  vbNewLine & vbNewLine & imageFile.FullPath, _
                                  My.Resources.Resource.MeterForm_FailedToProcessImage_Title, MessageBoxButtons.OK, _
                                  MessageBoxIcon.Error)))
@@ -162,14 +162,15 @@ Friend Class MeterForm
 
     ''' <summary>
     ''' Called from the worker thread. Invoke re-enters this method on the UI thread and blocks
-    ''' until the increment is done.
+    ''' until the increment is done. The bar's own Invoke is used: Mono raises Load, which starts
+    ''' the worker, before the form itself answers InvokeRequired, while the bar's window is made.
     ''' </summary>
     Private Sub IncrementProgressBarValue()
 
         If uiProgressbar.InvokeRequired Then
 
             Dim c As New IncrementProgressBarCallBack(AddressOf IncrementProgressBarValue)
-            Invoke(c)
+            uiProgressbar.Invoke(c)
         Else
             uiProgressbar.Value += 1
         End If

@@ -130,9 +130,9 @@ Public Class StartAndGoTests
                 End Using
             Next
 
-            ' A file that can't be read is reported when it fails, and the batch goes on to its summary.
+            ' A listed file that is gone is reported when it fails, and the batch goes on to its summary.
             ' Cross-thread use of a control throws here, as under a debugger.
-            File.WriteAllText(Path.Combine(folder, "two.png"), "not an image")
+            File.Delete(Path.Combine(folder, "one.png"))
             theForm.uiSaveOptionsControl.uiProcessedImageOutputFolderTextbox.Text = Path.Combine(folder, "again")
             summaries.Clear()
             Control.CheckForIllegalCrossThreadCalls = True
