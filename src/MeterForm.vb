@@ -80,6 +80,7 @@ Friend Class MeterForm
 
             Catch imageProcessorException As ImageProcessorException
                 e.Result = False
+                ' Shown on the form's thread, through the bar as in IncrementProgressBarValue.
                 uiProgressbar.Invoke(New MethodInvoker(Sub() MessageBox.Show(Me, My.Resources.Resource.MeterForm_FailedToProcessImage_Message & _
                                  vbNewLine & vbNewLine & imageFile.FullPath, _
                                  My.Resources.Resource.MeterForm_FailedToProcessImage_Title, MessageBoxButtons.OK, _
