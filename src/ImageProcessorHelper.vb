@@ -77,7 +77,7 @@ Class ImageProcessorHelper
         ' cnt counts every extension of every saveable format in list order, matching the flat
         ' index chosen in the save options. Example: if the first saveable format has two
         ' extensions, index 2 selects the first extension of the next saveable format. If no index
-        ' matches, settingsFile stays Nothing and the name gets no extension.
+        ' matches, settingsFile stays Nothing, the name gets no extension and saving throws.
         Dim cnt As Integer = 0
 
         'Search through image file formats 
@@ -139,9 +139,9 @@ Class ImageProcessorHelper
               ' "D:\Photos\Trip" has root "D:\" of length 3, leaving "Photos\Trip".
               SavePath = SavePath.Remove(0, index)
 
-              ' Joined without a separator, so the output folder needs its own trailing backslash
-              ' to keep the two parts apart.
-              SaveFolder = .SaveOutputFolder + SavePath
+              ' A backslash keeps the output folder and the source sub-path apart when the output
+              ' folder has no trailing separator.
+              SaveFolder = .SaveOutputFolder + If(.SaveOutputFolder.EndsWith("\") = False, "\", "") + SavePath
             End If
           Case SaveOptionsControl.OuputFolderMethod.SubFolder
 
@@ -310,6 +310,7 @@ Class ImageProcessorHelper
           End If
 
           'Get the type of file to save
+          If settingsFile Is Nothing Then Throw New ImageProcessorException("ProcessImage Method: No saveable file type is selected")
 
           'Switch type
           Select Case settingsFile.Format

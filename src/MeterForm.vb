@@ -80,10 +80,11 @@ Friend Class MeterForm
 
             Catch imageProcessorException As ImageProcessorException
                 e.Result = False
-                MessageBox.Show(Me, My.Resources.Resource.MeterForm_FailedToProcessImage_Message & _
+                ' Shown on the form's thread, through the bar as in IncrementProgressBarValue.
+                uiProgressbar.Invoke(New MethodInvoker(Sub() MessageBox.Show(Me, My.Resources.Resource.MeterForm_FailedToProcessImage_Message & _
                                  vbNewLine & vbNewLine & imageFile.FullPath, _
                                  My.Resources.Resource.MeterForm_FailedToProcessImage_Title, MessageBoxButtons.OK, _
-                                 MessageBoxIcon.Error)
+                                 MessageBoxIcon.Error)))
 
             End Try
 
@@ -104,7 +105,8 @@ Friend Class MeterForm
 
         Me.Visible = False
 
-        ' Cancellation is checked first because reading e.Result after a cancelled run throws.
+        ' Cancellation is checked first because reading e.Result after a cancelled run throws. A
+        ' run that ended with an error has no result either and gets the partial-success message.
         If e.Cancelled Then
 
 
@@ -112,7 +114,7 @@ Friend Class MeterForm
                 My.Resources.Resource.MeterForm_UserCancelledImageProcessing_Title, MessageBoxButtons.OK, _
                 MessageBoxIcon.Warning)
 
-        ElseIf Convert.ToBoolean(e.Result, System.Globalization.CultureInfo.InvariantCulture) Then
+        ElseIf e.Error Is Nothing AndAlso Convert.ToBoolean(e.Result, System.Globalization.CultureInfo.InvariantCulture) Then
 
             MessageBox.Show(Me, My.Resources.Resource.MeterForm_ImageProcessingSuccess_Message, _
                 My.Resources.Resource.MeterForm_ImageProcessingSuccess_Title, MessageBoxButtons.OK, _
@@ -161,14 +163,15 @@ Friend Class MeterForm
 
     ''' <summary>
     ''' Called from the worker thread. Invoke re-enters this method on the UI thread and blocks
-    ''' until the increment is done.
+    ''' until the increment is done. The bar's own Invoke is used: Mono raises Load, which starts
+    ''' the worker, before the form itself answers InvokeRequired, while the bar's window is made.
     ''' </summary>
     Private Sub IncrementProgressBarValue()
 
         If uiProgressbar.InvokeRequired Then
 
             Dim c As New IncrementProgressBarCallBack(AddressOf IncrementProgressBarValue)
-            Invoke(c)
+            uiProgressbar.Invoke(c)
         Else
             uiProgressbar.Value += 1
         End If

@@ -100,16 +100,22 @@ Public Class StartAndGoTests
             Dim before As ViewImageControl = theForm.uiUnProcessedViewImageControl
             Dim after As ViewImageControl = theForm.uiProcessedViewImageControl
             Dim previous As Image = Nothing
-            ' The second selection reuses the panels that the first one showed.
-            For Each row As Integer In New Integer() {0, 1}
-                grid.Selected.Rows.Clear()
-                grid.Selected.Rows.Add(grid.Rows(row))
-                Dim expected As Integer = If(row = 0, 30, 60)
-                Assert.True(WaitFor(Function() before.uiImagePanel.Visible AndAlso before.uiImagePictureBox.Image IsNot Nothing AndAlso before.uiImagePictureBox.Image.Width = expected))
-                Assert.True(WaitFor(Function() after.uiImagePanel.Visible AndAlso after.uiImagePictureBox.Image IsNot Nothing AndAlso after.uiImagePictureBox.Image IsNot previous))
-                previous = after.uiImagePictureBox.Image
-            Next
-            WaitForPreviews(theForm)
+            ' The second selection reuses the panels that the first one showed. Cross-thread use of
+            ' a control throws here, as under a debugger.
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                For Each row As Integer In New Integer() {0, 1}
+                    grid.Selected.Rows.Clear()
+                    grid.Selected.Rows.Add(grid.Rows(row))
+                    Dim expected As Integer = If(row = 0, 30, 60)
+                    Assert.True(WaitFor(Function() before.uiImagePanel.Visible AndAlso before.uiImagePictureBox.Image IsNot Nothing AndAlso before.uiImagePictureBox.Image.Width = expected))
+                    Assert.True(WaitFor(Function() after.uiImagePanel.Visible AndAlso after.uiImagePictureBox.Image IsNot Nothing AndAlso after.uiImagePictureBox.Image IsNot previous))
+                    previous = after.uiImagePictureBox.Image
+                Next
+                WaitForPreviews(theForm)
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
         End Using
     End Sub
 
@@ -150,7 +156,6 @@ Public Class StartAndGoTests
                                       End Sub
             theTimer.Start()
             theForm.uiGoControl.uiGoButton.PerformClick()
-            theTimer.Dispose()
             WaitForPreviews(theForm)
 
             Assert.Equal(New String() {DalvoRix.My.Resources.Resource.MeterForm_ImageProcessingSuccess_Title}, summaries.ToArray())
@@ -159,6 +164,21 @@ Public Class StartAndGoTests
                     Assert.Equal(New Size(20, 10), result.Size)
                 End Using
             Next
+
+            ' A listed file that is gone is reported when it fails, and the batch goes on to its summary.
+            ' Cross-thread use of a control throws here, as under a debugger.
+            File.Delete(Path.Combine(folder, "one.png"))
+            theForm.uiSaveOptionsControl.uiProcessedImageOutputFolderTextbox.Text = Path.Combine(folder, "again")
+            summaries.Clear()
+            Control.CheckForIllegalCrossThreadCalls = True
+            Try
+                theForm.uiGoControl.uiGoButton.PerformClick()
+            Finally
+                Control.CheckForIllegalCrossThreadCalls = False
+            End Try
+            theTimer.Dispose()
+            WaitForPreviews(theForm)
+            Assert.Equal(New String() {DalvoRix.My.Resources.Resource.MeterForm_FailedToProcessImage_Title, DalvoRix.My.Resources.Resource.MeterForm_ImageProcessingPartialSuccess_Title}, summaries.ToArray())
         End Using
     End Sub
 
