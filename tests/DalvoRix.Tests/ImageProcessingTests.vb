@@ -316,9 +316,7 @@ Public Class ImageProcessingTests
     Public Sub NoSelectedFileTypeIsAProcessingError()
         Dim profile As Profile = NewProfile(PngEntry)
         profile.Save.SaveProcessedImageFileTypeSelectedIndex = -1
-        Using helper As New ImageProcessorHelper
-            Assert.Throws(Of ImageProcessorException)(Sub() helper.ProcessImage(New ImageFile(MakeImage("a.png")), profile, True))
-        End Using
+        Assert.Throws(Of ImageProcessorException)(Sub() Process(profile, MakeImage("a.png")))
     End Sub
 
     <Fact>
