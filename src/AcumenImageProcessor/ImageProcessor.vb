@@ -507,7 +507,7 @@ Friend Class ImageProcessor
                 If useLzwCompression = True Then
                     freeimageEncoderFlag = FreeImageEncoderFlag.TiffLzw
                 Else
-                    freeimageEncoderFlag = FreeImageEncoderFlag.JpegQualityBad
+                    freeimageEncoderFlag = FreeImageEncoderFlag.TiffNone
                 End If
                 ' The bit depth comes from the pixel format captured at Load, not from the working
                 ' image, which is always 32bpp after Load.
