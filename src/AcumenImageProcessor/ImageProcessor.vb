@@ -744,10 +744,10 @@ Friend Class ImageProcessor
             ' Equal ratios take the height branch, which gives the same size as the width branch.
             If scaleWidth > scaleHeight Then
                 'Image to be resized from width
-                newDimensions.Height = Convert.ToInt32((_processImage.Height / 100) * (CType(newDimensions.Width, Double) / (_processImage.Width / 100)))
+                newDimensions.Height = Convert.ToInt32((_processImage.Height / 100) * (newDimensions.Width / (_processImage.Width / 100)))
             Else
                 'Image to be resized from height
-                newDimensions.Width = Convert.ToInt32((_processImage.Width / 100) * (CType(newDimensions.Height, Double) / (_processImage.Height / 100)))
+                newDimensions.Width = Convert.ToInt32((_processImage.Width / 100) * (newDimensions.Height / (_processImage.Height / 100)))
             End If
             Resize(newDimensions)
         Catch ex As Exception
@@ -880,7 +880,7 @@ Friend Class ImageProcessor
             gp.Transform(positionMatrix)
 
             ''Fill GraphicsPath         
-            textFillBrush = textFill.CreateBrush(New Rectangle(textPositionPoint.X, textPositionPoint.Y, Convert.ToInt32(actualTextSizeRectF.Width), Convert.ToInt32(actualTextSizeRectF.Height)), textTransparencyPercentage)
+            textFillBrush = textFill.CreateBrush(New Rectangle(textPositionPoint.X, textPositionPoint.Y, actualTextSizeRectF.Width, actualTextSizeRectF.Height), textTransparencyPercentage)
             mainGraphics.FillPath(textFillBrush, gp)
             mainGraphics.Dispose()
         Catch ex As Exception
@@ -965,13 +965,13 @@ Friend Class ImageProcessor
             Dim actualTextSizeRectF As Rectangle = imagingAlgo.GetTextBoundingRectangle
             ' Each half is rounded on its own here, so placement can differ by a pixel from
             ' AddText, which rounds the whole expression once.
-            Dim yWorkingTopOffset As Integer = CType(CType(workingBitmap.Height / 2, Int32) - CType(actualTextSizeRectF.Height / 2, Int32) - actualTextSizeRectF.Top, Int32)
-            Dim xWorkingLeftOffset As Integer = CType(CType(workingBitmap.Width / 2, Int32) - CType(actualTextSizeRectF.Width / 2, Int32) - actualTextSizeRectF.Left, Int32)
+            Dim yWorkingTopOffset As Integer = CType(workingBitmap.Height / 2, Int32) - CType(actualTextSizeRectF.Height / 2, Int32) - actualTextSizeRectF.Top
+            Dim xWorkingLeftOffset As Integer = CType(workingBitmap.Width / 2, Int32) - CType(actualTextSizeRectF.Width / 2, Int32) - actualTextSizeRectF.Left
             workingBitmapGraphicsObject.Dispose()
             workingBitmap.Dispose()
 
             ''Get position
-            Dim textSizeF As New SizeF(CType(actualTextSizeRectF.Width, Single), CType(actualTextSizeRectF.Height, Single))
+            Dim textSizeF As New SizeF(actualTextSizeRectF.Width, actualTextSizeRectF.Height)
             ' Anchoring uses the rendered text box, not MeasureString's padded size, so edge
             ' positions sit against the visible glyphs.
             Dim workingTextPosition As Point = CalculateXAndYByPositionWithOffset(textPosition, _processImage.Size, textSizeF.ToSize, textPositionOffsetX, textPositionOffsetY)
@@ -989,7 +989,7 @@ Friend Class ImageProcessor
             gp.Transform(positionMatrix)
 
             ''Fill GraphicsPath
-            textFillBrush = textFill.CreateBrush(New Rectangle(workingTextPosition.X, workingTextPosition.Y, Convert.ToInt32(actualTextSizeRectF.Width), Convert.ToInt32(actualTextSizeRectF.Height)), textTransparencyPercentage)
+            textFillBrush = textFill.CreateBrush(New Rectangle(workingTextPosition.X, workingTextPosition.Y, actualTextSizeRectF.Width, actualTextSizeRectF.Height), textTransparencyPercentage)
             mainGraphics.FillPath(textFillBrush, gp)
             mainGraphics.Dispose()
         Catch ex As Exception
