@@ -1042,8 +1042,7 @@ Friend Class ImageProcessor
                             'Find & Replace Exif Details
                             Dim exifTextFormatting As String = ""
                             If flag.Groups("formatting").Success = True Then
-                                Dim formattingGroup As Group = flag.Groups("formatting")
-                                exifTextFormatting = formattingGroup.Value
+                                exifTextFormatting = flag.Groups("formatting").Value
                             End If
                             ' Exif values come from the items cached at Load, so they still
                             ' resolve after resizes and other edits. Without cached items, an
