@@ -103,7 +103,7 @@ Namespace AcumenImageProcessor.FreeImage
             dib = Swap(dib, FreeImage_ConvertTo32Bits(dib))
             Dim result As New Bitmap(FreeImage_GetWidth(dib), FreeImage_GetHeight(dib), PixelFormat.Format32bppArgb)
             Dim data As BitmapData = result.LockBits(New Rectangle(Point.Empty, result.Size), ImageLockMode.WriteOnly, PixelFormat.Format32bppArgb)
-            FreeImage_ConvertToRawBits(data.Scan0, dib, data.Stride, 32, RedMask, GreenMask, BlueMask, True)
+            FreeImage_ConvertToRawBits(data.Scan0, dib, data.Stride, FreeImageBitPerPixel.BitPerPixel32, RedMask, GreenMask, BlueMask, True)
             result.UnlockBits(data)
             result.SetResolution(FreeImage_GetDotsPerMeterX(dib) * MetresPerInch, FreeImage_GetDotsPerMeterY(dib) * MetresPerInch)
             FreeImage_Unload(dib)
@@ -158,7 +158,7 @@ Namespace AcumenImageProcessor.FreeImage
         Private Shared Function CreateDib(ByVal image As Image) As IntPtr
             Dim source As Bitmap = CType(image, Bitmap)
             Dim data As BitmapData = source.LockBits(New Rectangle(Point.Empty, source.Size), ImageLockMode.ReadOnly, PixelFormat.Format32bppArgb)
-            Dim dib As IntPtr = FreeImage_ConvertFromRawBits(data.Scan0, data.Width, data.Height, data.Stride, 32, RedMask, GreenMask, BlueMask, True)
+            Dim dib As IntPtr = FreeImage_ConvertFromRawBits(data.Scan0, data.Width, data.Height, data.Stride, FreeImageBitPerPixel.BitPerPixel32, RedMask, GreenMask, BlueMask, True)
             source.UnlockBits(data)
             If dib = IntPtr.Zero Then Throw New ImageProcessorException("FreeImageWrapper: cannot convert the image")
             FreeImage_SetDotsPerMeterX(dib, CInt(source.HorizontalResolution / MetresPerInch))
