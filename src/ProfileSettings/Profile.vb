@@ -84,7 +84,7 @@ Namespace ProfileSettings
         ' to save it to a file using either regular local file
         ' calls or isolated storage.
         '
-        Dim uiCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+        Dim currentCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
 
 
@@ -103,7 +103,7 @@ Namespace ProfileSettings
                 stream = New System.IO.FileStream(fileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
             End If
         Catch ex As Exception When TypeOf ex Is System.IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
-            System.Threading.Thread.CurrentThread.CurrentCulture = uiCulture
+            System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
 
             Return False
         End Try
@@ -121,7 +121,7 @@ Namespace ProfileSettings
             stream.Close()
         End Try
 
-        System.Threading.Thread.CurrentThread.CurrentCulture = uiCulture
+        System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
 
         Return retval
     End Function
@@ -135,7 +135,7 @@ Namespace ProfileSettings
         ' to deserialize an object of type Profile
         '
         '
-        Dim uiCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
+        Dim currentCulture As System.Globalization.CultureInfo = System.Threading.Thread.CurrentThread.CurrentCulture
         System.Threading.Thread.CurrentThread.CurrentCulture = System.Globalization.CultureInfo.InvariantCulture
 
         Dim settings As Profile = Nothing
@@ -154,7 +154,7 @@ Namespace ProfileSettings
                 stream = New System.IO.FileStream(fileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
             End If
         Catch ex As Exception When TypeOf ex Is System.IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
-            System.Threading.Thread.CurrentThread.CurrentCulture = uiCulture
+            System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
             Return Nothing
         End Try
 
@@ -172,7 +172,7 @@ Namespace ProfileSettings
             stream.Close()
         End Try
 
-        System.Threading.Thread.CurrentThread.CurrentCulture = uiCulture
+        System.Threading.Thread.CurrentThread.CurrentCulture = currentCulture
 
         Return settings
     End Function
