@@ -84,9 +84,9 @@ Friend Class CropAreaSelectionForm
 
     End Sub
 
-    Private Sub ImageViewerForm_Resize(ByVal sender As System.Object, _
-                                       ByVal e As System.EventArgs) _
-                                       Handles Me.Resize
+    Private Sub CropAreaSelectionForm_Resize(ByVal sender As System.Object, _
+                                             ByVal e As System.EventArgs) _
+                                             Handles Me.Resize
 
         ' The scale and the centring are recomputed on every resize.
         Me.DisplayScaledCenteredImage()

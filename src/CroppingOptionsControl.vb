@@ -16,7 +16,7 @@ Friend Class CroppingOptionsControl
 
 #Region "Event Methods"
 
-    Private Sub BorderOptionsControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub CroppingOptionsControl_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         Return
 

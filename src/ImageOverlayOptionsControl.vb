@@ -32,7 +32,7 @@ Friend Class ImageOverlayOptionsControl
 
 #Region "RadioButton Checked Changed"
 
-    Private Sub uiTextPositionMethodRadiobuttons_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uiOverlayPositionMethodFixedPositionWithOffsetRadiobutton.CheckedChanged, uiOverlayPositionMethodXAndYRadiobutton.CheckedChanged
+    Private Sub uiOverlayPositionMethodRadiobuttons_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uiOverlayPositionMethodFixedPositionWithOffsetRadiobutton.CheckedChanged, uiOverlayPositionMethodXAndYRadiobutton.CheckedChanged
         Dim theRadioButton As RadioButton = DirectCast(sender, RadioButton)
         If theRadioButton.Checked Then
             Select Case theRadioButton.Name
