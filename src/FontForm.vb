@@ -189,15 +189,14 @@ Friend Class FontForm
 
     ''' <summary>
     ''' Probes each style by building a 12 pt Drawing.Font. An ArgumentException means the typeface
-    ''' cannot take that style. alCreated records the Regular probe, regCreated the Bold one. The
-    ''' effect checkboxes are enabled or disabled the same way.
+    ''' cannot take that style. The effect checkboxes are enabled or disabled the same way.
     ''' </summary>
     Private Sub LoadFontStyleCombo(ByVal fontFamily As String, _
                                    ByVal preferredFontStyle As SelectableFontStyle)
         ' Loop through and see what options are available for the font style comobo.
         Dim testCreateFont As Drawing.Font
-        Dim alCreated As Boolean = True
-        Dim regCreated As Boolean = True
+        Dim regularCreated As Boolean = True
+        Dim boldCreated As Boolean = True
         Dim itCreated As Boolean = True
         Dim biCreated As Boolean = True
         testCreateFont = Nothing
@@ -205,13 +204,13 @@ Friend Class FontForm
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Regular)
             testCreateFont.Dispose()
         Catch ex As ArgumentException
-            alCreated = False
+            regularCreated = False
         End Try
         Try
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Bold)
             testCreateFont.Dispose()
         Catch ex As ArgumentException
-            regCreated = False
+            boldCreated = False
         End Try
         Try
             testCreateFont = New Drawing.Font(fontFamily, 12, Drawing.FontStyle.Italic)
@@ -245,11 +244,11 @@ Friend Class FontForm
         ' Stays 0 when the preferred style is unavailable, so the first listed style is chosen.
         Dim selectedPosition As Integer = 0
         Dim itemPosition As Integer = -1
-        If alCreated Then
+        If regularCreated Then
             itemPosition = uiFontStyleCombobox.Items.Add(FontForm_FontStyle_Regular)
             If preferredFontStyle = SelectableFontStyle.Regular Then selectedPosition = itemPosition
         End If
-        If regCreated Then
+        If boldCreated Then
             itemPosition = uiFontStyleCombobox.Items.Add(FontForm_FontStyle_Bold)
             If preferredFontStyle = SelectableFontStyle.Bold Then selectedPosition = itemPosition
         End If
