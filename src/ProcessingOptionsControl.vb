@@ -140,8 +140,8 @@ Friend Class ProcessingOptionsControl
                                                         ProcessingOption.OptionType)
                 ' The option is looked up by its type, which is stored in a hidden column, rather
                 ' than by row index.
-                Dim option1 As ProcessingOption = _processingOptions.GetByProcessingOptionType(selectedProcessType)
-                option1.ProcessingOptionTicked = Not option1.ProcessingOptionTicked
+                Dim processOption As ProcessingOption = _processingOptions.GetByProcessingOptionType(selectedProcessType)
+                processOption.ProcessingOptionTicked = Not processOption.ProcessingOptionTicked
             End If
         End If
     End Sub
@@ -230,22 +230,22 @@ Friend Class ProcessingOptionsControl
     ''' </summary>
     Private Sub uiResetProcessingOptionOrderButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiResetProcessingOptionOrderButton.Click
         'Reset to default order.
-        For Each option1 As ProcessingOption In _processingOptions
+        For Each processOption As ProcessingOption In _processingOptions
             ' Every OptionType needs a case here. A type without one keeps its old order and may
             ' end up sharing a value with another step.
-            Select Case option1.ProcessingOptionType
+            Select Case processOption.ProcessingOptionType
                 Case ProcessingOption.OptionType.Border
-                    option1.ProcessingOptionOrder = 3
+                    processOption.ProcessingOptionOrder = 3
                 Case ProcessingOption.OptionType.Crop
-                    option1.ProcessingOptionOrder = 0
+                    processOption.ProcessingOptionOrder = 0
                 Case ProcessingOption.OptionType.OverlayImage
-                    option1.ProcessingOptionOrder = 5
+                    processOption.ProcessingOptionOrder = 5
                 Case ProcessingOption.OptionType.Resize
-                    option1.ProcessingOptionOrder = 1
+                    processOption.ProcessingOptionOrder = 1
                 Case ProcessingOption.OptionType.RotateFlip
-                    option1.ProcessingOptionOrder = 2
+                    processOption.ProcessingOptionOrder = 2
                 Case ProcessingOption.OptionType.Text
-                    option1.ProcessingOptionOrder = 4
+                    processOption.ProcessingOptionOrder = 4
             End Select
         Next
         'Sort the options.
@@ -280,10 +280,10 @@ Friend Class ProcessingOptionsControl
             uiErrorProvider.SetError(uiSelectProcessingOptionGroupbox, "")
         End If
         'Propagate the message from Processing Option to Main Control.
-        Dim option1 As ProcessingOption = CType(sender, ProcessingOption)
+        Dim processOption As ProcessingOption = CType(sender, ProcessingOption)
         Dim eventArg As New ProcessingOptionControlTickedChangedEventArgs
-        eventArg.TheOption = option1.ProcessingOptionType
-        eventArg.IsTicked = option1.ProcessingOptionTicked
+        eventArg.TheOption = processOption.ProcessingOptionType
+        eventArg.IsTicked = processOption.ProcessingOptionTicked
         RaiseEvent SettingsChanged(Me, New EventArgs)
         RaiseEvent ProcessingOptionTickedChanged(Me, eventArg)
     End Sub
@@ -318,9 +318,9 @@ Friend Class ProcessingOptionsControl
                                                    ProcessingOption.OptionType.OverlayImage, _
                                                    5, False))
         '2. Initialize each processing option and add an event switch for each of them.
-        For Each option1 As ProcessingOption In _processingOptions
+        For Each processOption As ProcessingOption In _processingOptions
             ' Handlers are attached after all six options exist and before the grid is bound.
-            AddHandler option1.TickedChanged, AddressOf ProcessingOption_TickedChanged
+            AddHandler processOption.TickedChanged, AddressOf ProcessingOption_TickedChanged
         Next
         '3. Overide resouce to data.
         ResourceControl()
