@@ -110,8 +110,6 @@ Friend Class ProcessingOptionsControl
     Private Sub uiProcessingOptionsGrid_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles uiProcessingOptionsGrid.MouseDown
         'Local variables
         Dim cell As Infragistics.Win.UltraWinGrid.UltraGridCell = Nothing
-        'Give hint to client where processing steps has been clicked.
-        Dim point As New Point(e.X, e.Y)
         ' A left or a right click both toggle the tick.
         If e.Button = Windows.Forms.MouseButtons.Left Or e.Button = Windows.Forms.MouseButtons.Right Then
             'Get UI element from point
