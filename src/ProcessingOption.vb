@@ -19,7 +19,7 @@
 
 #Region "Initialization"
 
-    Public Sub New(ByVal processingOptionDisplayName As [String], ByVal processingOptionType As OptionType, ByVal processingOptionOrder As Integer, ByVal processingOptionTicked As Boolean)
+    Public Sub New(ByVal processingOptionDisplayName As String, ByVal processingOptionType As OptionType, ByVal processingOptionOrder As Integer, ByVal processingOptionTicked As Boolean)
 
         _processingOptionDisplayName = processingOptionDisplayName
         _processingOptionType = processingOptionType
