@@ -75,8 +75,7 @@ Friend Class RotateAndFlipOptionsControl
         If theProfile Is Nothing Then Throw New ArgumentNullException("theProfile")
 
         ' Load rotate and flip settings
-        Dim flipAndRotateOptions As ProfileSettings.RotateFlipProfile = theProfile.RotateFlip
-        With flipAndRotateOptions
+        With theProfile.RotateFlip
 
             ' Set flip settings
             Select Case .FlipMethod
@@ -136,8 +135,7 @@ Friend Class RotateAndFlipOptionsControl
         If theProfile Is Nothing Then Throw New ArgumentNullException("theProfile")
 
         ' Grab the settings profile
-        Dim flipAndRotateOptions As ProfileSettings.RotateFlipProfile = theProfile.RotateFlip
-        With flipAndRotateOptions
+        With theProfile.RotateFlip
 
             ' Save flip settings
             If uiFlipHorizontalRadiobutton.Checked Then
