@@ -385,8 +385,9 @@ Partial Friend Class FillSelectionForm
     ''' <remarks></remarks>
     Private Sub LoadHatchStyles(ByVal selectedStyle As HatchStyle)
 
-        ' The items appear in this order and the selection is matched by position. Two styles
-        ' appear twice: Cross at positions 1 and 20, and Horizontal at 16 and 25.
+        ' The items appear in this order and the selection is matched by position. LargeGrid is
+        ' the same style as Cross, and Min the same as Horizontal, so two styles appear twice: at
+        ' positions 1 and 20, and at 16 and 25.
         Dim hatches As New List(Of Hatch)
         ' Fill the list with our custom built HatchStyle objects
         hatches.Add(New Hatch(HatchStyle.BackwardDiagonal, SpaceTitleCase(HatchStyle.BackwardDiagonal.ToString)))
@@ -409,12 +410,12 @@ Partial Friend Class FillSelectionForm
         hatches.Add(New Hatch(HatchStyle.HorizontalBrick, SpaceTitleCase(HatchStyle.HorizontalBrick.ToString)))
         hatches.Add(New Hatch(HatchStyle.LargeCheckerBoard, SpaceTitleCase(HatchStyle.LargeCheckerBoard.ToString)))
         hatches.Add(New Hatch(HatchStyle.LargeConfetti, SpaceTitleCase(HatchStyle.LargeConfetti.ToString)))
-        hatches.Add(New Hatch(HatchStyle.Cross, SpaceTitleCase(HatchStyle.Cross.ToString)))
+        hatches.Add(New Hatch(HatchStyle.LargeGrid, SpaceTitleCase(HatchStyle.LargeGrid.ToString)))
         hatches.Add(New Hatch(HatchStyle.LightDownwardDiagonal, SpaceTitleCase(HatchStyle.LightDownwardDiagonal.ToString)))
         hatches.Add(New Hatch(HatchStyle.LightHorizontal, SpaceTitleCase(HatchStyle.LightHorizontal.ToString)))
         hatches.Add(New Hatch(HatchStyle.LightUpwardDiagonal, SpaceTitleCase(HatchStyle.LightUpwardDiagonal.ToString)))
         hatches.Add(New Hatch(HatchStyle.LightVertical, SpaceTitleCase(HatchStyle.LightVertical.ToString)))
-        hatches.Add(New Hatch(HatchStyle.Horizontal, SpaceTitleCase(HatchStyle.Horizontal.ToString)))
+        hatches.Add(New Hatch(HatchStyle.Min, SpaceTitleCase(HatchStyle.Min.ToString)))
         hatches.Add(New Hatch(HatchStyle.NarrowHorizontal, SpaceTitleCase(HatchStyle.NarrowHorizontal.ToString)))
         hatches.Add(New Hatch(HatchStyle.NarrowVertical, SpaceTitleCase(HatchStyle.NarrowVertical.ToString)))
         hatches.Add(New Hatch(HatchStyle.OutlinedDiamond, SpaceTitleCase(HatchStyle.OutlinedDiamond.ToString)))
