@@ -67,7 +67,7 @@ Class ImageProcessorHelper
       Dim tempFullPath As String = ""
 
       'Get the place to save the file to
-      Dim settingsFile As ImageFormat = Nothing
+      Dim saveImageFormat As ImageFormat = Nothing
       ' The output path is built before the steps run because the text steps take it as an
       ' argument.
       With theProfile.Save
@@ -77,7 +77,7 @@ Class ImageProcessorHelper
         ' cnt counts every extension of every saveable format in list order, matching the flat
         ' index chosen in the save options. Example: if the first saveable format has two
         ' extensions, index 2 selects the first extension of the next saveable format. If no index
-        ' matches, settingsFile stays Nothing, the name gets no extension and saving throws.
+        ' matches, saveImageFormat stays Nothing, the name gets no extension and saving throws.
         Dim cnt As Integer = 0
 
         'Search through image file formats 
@@ -94,7 +94,7 @@ Class ImageProcessorHelper
               If (cnt = .SaveProcessedImageFileTypeSelectedIndex) Then
 
                 'If save image
-                settingsFile = item
+                saveImageFormat = item
                 tempFileExtension = extension
 
                 foundItem = True
@@ -310,10 +310,10 @@ Class ImageProcessorHelper
           End If
 
           'Get the type of file to save
-          If settingsFile Is Nothing Then Throw New ImageProcessorException("ProcessImage Method: No saveable file type is selected")
+          If saveImageFormat Is Nothing Then Throw New ImageProcessorException("ProcessImage Method: No saveable file type is selected")
 
           'Switch type
-          Select Case settingsFile.Format
+          Select Case saveImageFormat.Format
             Case ImageProcessor.SupportedImageFileFormat.Jpeg
 
               'Save as Jpeg so set the quality
@@ -333,7 +333,7 @@ Class ImageProcessorHelper
             ' above.
             Case Else
               'Save image
-              _processor.Save(tempFullPath, settingsFile.Format)
+              _processor.Save(tempFullPath, saveImageFormat.Format)
           End Select
         End With
       End If
