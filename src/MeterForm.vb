@@ -64,7 +64,7 @@ Friend Class MeterForm
         e.Result = True
 
         '! Set up processing
-        Dim processImage As New ImageProcessorHelper()
+        Dim processorHelper As New ImageProcessorHelper()
 
         For Each imageFile As ImageFile In _imageFilesToProcess
 
@@ -75,7 +75,7 @@ Friend Class MeterForm
             End If
 
             Try
-                processImage.ProcessImage(imageFile, _
+                processorHelper.ProcessImage(imageFile, _
                                           _processingProfile, True, theBackgroundWorker)
 
             Catch imageProcessorException As ImageProcessorException
@@ -95,7 +95,7 @@ Friend Class MeterForm
 
         Next
 
-        processImage.Dispose()
+        processorHelper.Dispose()
 
     End Sub
 
