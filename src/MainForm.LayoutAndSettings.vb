@@ -449,9 +449,7 @@ Partial Friend Class MainForm
     Private Function SaveProfileToIsolatedStorage(ByVal fileName As String) As Boolean
         Dim theProfile As Profile = CreateProfileFromImageSettingControls()
 
-        Dim success As Boolean
-        success = Profile.SaveProfile(fileName, True, theProfile)
-        Return success
+        Return Profile.SaveProfile(fileName, True, theProfile)
 
     End Function
 #End Region ' Docking Persisting
