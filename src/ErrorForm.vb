@@ -23,7 +23,7 @@ Friend Class ErrorForm
         ' their text. A Nothing exception gives the failure lines instead of details.
         Try
             strError = strError & "Software Version: " & vbNewLine & vbNewLine
-            strError = strError & Application.ProductVersion.ToString & vbNewLine & vbNewLine
+            strError = strError & Application.ProductVersion & vbNewLine & vbNewLine
             strError = strError & "Machine Information: " & vbNewLine & vbNewLine
             strError = strError & "Operating System Name: " & My.Computer.Info.OSFullName & vbNewLine
             strError = strError & "Operating System Platform: " & My.Computer.Info.OSPlatform & vbNewLine
